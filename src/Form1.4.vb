@@ -1,0 +1,7 @@
+Imports System.Data.SqlServerCe
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+End Class

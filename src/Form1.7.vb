@@ -1,0 +1,427 @@
+Imports System.Data.SqlServerCe
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Budget "
+
+    Private Sub mnuContextBgUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextBgUpdate.Click
+        Try
+            Dim costr, mth As String
+            Dim datasearch() As String
+            Dim monthnumber, continueUpdate, id As Integer
+            Dim dtselected As DateTime
+            Dim dtcurrent As DateTime
+
+            continueUpdate = 0
+            ' FocusedItem is Nothing when no row is focused, and a non-numeric first column fails
+            ' the conversion to Integer. Both end in the "No record selected." message in the
+            ' Catch.
+            id = lstBg.FocusedItem.SubItems(0).Text
+            ' The combos are filled before the record is read, so the SelectedValue and
+            ' SelectedItem set inside the loop have entries to match.
+            fillSubAccCombo(cmbBgAcc, "3,4,5")
+            fillMonthCombo(cmbBgMth)
+
+            cn = New SqlCeConnection("Data Source= " & ApplicationLocation() & conStr)
+            cn.Open()
+            costr = "SELECT * FROM Budget where Budget_ID =" & id
+            cmd = New SqlCeCommand(costr, cn)
+            cmd.CommandType = CommandType.Text
+            dr = cmd.ExecuteReader(CommandBehavior.Default)
+            While dr.Read
+                cmbBgAcc.SelectedValue = dr.Item(1)
+                ' Column 2 holds the budget period as a three-letter month, a dash and the year.
+                ' Part 0 is the month and part 1 is the year.
+                datasearch = Split((dr.Item(2)), "-")
+                cmbBgMth.SelectedItem = datasearch(0)
+                fillYearCombo(cmbBgYr, datasearch(1))
+                txtBgAmt.Text = dr.Item(3)
+            End While
+            dr.Close()
+
+            'only allow to update budget greater than current month
+            mth = datasearch(0)
+            ' Maps the month text to 1-12. An unmatched text leaves monthnumber at 0, so the
+            ' DateTime constructor throws and the Catch shows its message.
+            Select Case mth
+                Case "JAN"
+                    monthnumber = 1
+                Case "FEB"
+                    monthnumber = 2
+                Case "MAR"
+                    monthnumber = 3
+                Case "APR"
+                    monthnumber = 4
+                Case "MAY"
+                    monthnumber = 5
+                Case "JUN"
+                    monthnumber = 6
+                Case "JUL"
+                    monthnumber = 7
+                Case "AUG"
+                    monthnumber = 8
+                Case "SEP"
+                    monthnumber = 9
+                Case "OCT"
+                    monthnumber = 10
+                Case "NOV"
+                    monthnumber = 11
+                Case "DEC"
+                    monthnumber = 12
+                Case Else
+            End Select
+            ' The first day of the budget month is compared with today, so the current month
+            ' counts as current or previous and needs confirmation. Only later months open without
+            ' a prompt.
+            dtselected = New DateTime(datasearch(1), monthnumber, 1)
+            dtcurrent = Today
+            If dtselected <= dtcurrent Then
+                ' No is the default button, so an update of a current or past budget goes ahead
+                ' only when Yes is chosen.
+                Dim msg As DialogResult = MessageBox.Show("You are trying to modify current/previous budget. Are you sure?", "Confirm Budget", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+                Select Case msg
+                    Case Windows.Forms.DialogResult.Yes
+                        continueUpdate = 1
+                    Case Else
+                End Select
+            Else
+                continueUpdate = 1
+            End If
+
+            If continueUpdate = 1 Then
+                lblNewBudget.Text = "Edit Budget"
+                btnBgNew.Text = "Update"
+                ' bgid is the Budget_ID that Update will write to. It is set only when the edit
+                ' goes ahead.
+                bgid = lstBg.FocusedItem.SubItems(0).Text
+                ShowPanel(pnlNewBudget)
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show("No record selected." & ex.ToString, "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
+        GC.Collect()
+    End Sub
+
+    Private Sub mnuContextBgDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextBgDelete.Click
+        Try
+            Dim query As String
+
+            cn = New SqlCeConnection("Data Source= " & ApplicationLocation() & conStr)
+            cn.Open()
+
+            Dim msg As DialogResult = MessageBox.Show("Delete selected record. Are you sure?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            Select Case msg
+                Case Windows.Forms.DialogResult.Yes
+                    query = "delete from Budget where Budget_ID = @id"
+                    cmd = New SqlCeCommand(query, cn)
+                    cmd.CommandType = CommandType.Text
+                    ' CInt throws on an empty or non-numeric first column, and the Catch reports
+                    ' that as "No record selected."
+                    cmd.Parameters.AddWithValue("@id", CInt(lstBg.FocusedItem.SubItems(0).Text))
+                    cmd.ExecuteNonQuery()
+                    MessageBox.Show("Record deleted.", "Success", MessageBoxButtons.OK, _
+                                                MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                    showBudget()
+                Case Else
+
+            End Select
+            cn.Close()
+
+        Catch ex As Exception
+            MessageBox.Show("No record selected.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
+    End Sub
+
+#End Region
+#Region " Calculate Tip "
+
+    Private Sub btnTip_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTip.Click
+        If Trim(txtBillAmt.Text) = "" Then
+            MessageBox.Show("Enter Amount.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
+        ' Blank input has already returned above, so this branch only has to reject non-numeric
+        ' text.
+        If txtBillAmt.Text <> "" And Not IsNumeric(txtBillAmt.Text) Then
+            MessageBox.Show("Enter a valid amount.", "Invalid Amount", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            txtBillAmt.Text = ""
+        ElseIf txtBillAmt.Text = 0 Then
+            MessageBox.Show("Enter a valid amount.", "Invalid Amount", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Else
+            Dim amt As Double
+            Dim TipAmt As Double
+            amt = txtBillAmt.Text
+            Dim PplAmt As Double
+
+            ' When rdTip1 is checked, numTip is a percentage of the bill; otherwise it is a fixed
+            ' tip amount. For example, a bill of 80 with a 15 percent tip among 4 people gives a
+            ' tip of 12, a total of 92 and 23 each.
+            If rdTip1.Checked = True Then
+                TipAmt = ((amt * Convert.ToDouble(numTip.Value)) / 100)
+            Else
+                TipAmt = Convert.ToDouble(numTip.Value)
+            End If
+
+            ' The split uses the unrounded tip and total. Rounding to two decimals happens only
+            ' when the labels are filled.
+            PplAmt = (amt + TipAmt) / Convert.ToDouble(numPpl.Value)
+            lblTotTipAmt.Text = getCurrency() & " " & Math.Round((TipAmt), 2)
+            lblTotAmtPay.Text = getCurrency() & " " & Math.Round((amt + TipAmt), 2)
+            lblTotEachPay.Text = getCurrency() & " " & Math.Round((PplAmt), 2)
+
+        End If
+    End Sub
+
+#End Region
+
+#Region " Menu Event "
+
+    Private Sub mnuCalcTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalcTip.Click
+        ShowPanel(pnlCalcTip)
+        txtBillAmt.Text = ""
+        rdTip1.Checked = True
+        ' Starting at 1 person keeps the divisor in btnTip_Click above zero when the panel opens.
+        numPpl.Value = 1
+        numTip.Value = 1
+        lblTotTipAmt.Text = ""
+        lblTotAmtPay.Text = ""
+        lblTotEachPay.Text = ""
+    End Sub
+
+    Private Sub mnuMainScr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainScr.Click
+        ShowPanel(pnlMainScr)
+    End Sub
+
+    Private Sub lnkAbount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ShowPanel(pnlAbout)
+    End Sub
+
+#End Region
+
+#Region " Registration "
+
+    Private Sub bntCurrency_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntCurrency.Click
+        If rdCurrency1.Checked = False And rdCurrency2.Checked = False Then
+            MessageBox.Show("Please select an option to continue.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+
+        ElseIf rdCurrency1.Checked = True Then
+            ' SelectedItem is compared late-bound, so no selection (Nothing) equals "" and leads
+            ' to the prompt.
+            If cmbCurrency.SelectedItem <> "" Then
+                setCurrency(cmbCurrency.SelectedItem)
+            Else
+                MessageBox.Show("Select Currency.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            End If
+        ElseIf rdCurrency2.Checked = True Then
+            If Trim(txtCurrency.Text) = "" Then
+                MessageBox.Show("Enter Currency.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Else
+                setCurrency(Trim(txtCurrency.Text))
+                txtCurrency.Text = "" 'for lbl currency refresh
+            End If
+        End If
+        GC.Collect()
+    End Sub
+
+    Private Sub mnuRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegister.Click
+        ShowPanel(pnlRegister)
+        ' When the product is not registered, the panel keeps its default texts and the enabled
+        ' Register button.
+        If getRegistered() = True Then
+            lblRegisterStatus.Text = "moneyControl - Registered"
+            lblRegisterMsg.Text = "This product is registered."
+            lblLicenceKey.Text = "Licence Key"
+            txtLicence.Text = getLicenseKey()
+            txtLicence.Enabled = False
+            btnRegister.Visible = False
+
+        End If
+        ' The IMEI is shown whether or not the product is registered, since the licence code is
+        ' derived from it.
+        lblIMEINo.Text = disp_imei_no
+
+    End Sub
+
+    Private Sub btnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
+        Dim strKey, strCode, strPeriod, strMonth, strToday, strCompare As String
+        Dim arCode() As String
+        Dim isValidPeriod, isValidCode As Boolean
+
+        strCode = getLicenseCode(disp_imei_no)
+
+        Try
+            arCode = Split(txtLicence.Text, "-")
+            'validate license code
+            If Len(arCode(0)) > 12 Then
+                ' Only when the first dash-separated segment is longer than 12 characters, the
+                ' characters at positions 2, 4, 6, 8, 10 and 12 are dropped and the rest kept in
+                ' order, so a 16-character segment leaves 10. A shorter segment leaves strKey
+                ' empty, and that empty value is what gets compared with strCode.
+                For i = 1 To Len(arCode(0))
+                    If i = 2 Or i = 4 Or i = 6 Or i = 8 Or i = 10 Or i = 12 Then
+                    Else
+                        strKey = strKey & Mid(arCode(0), i, 1)
+                    End If
+                Next
+            End If
+            'validate license period
+            strMonth = Month(Date.Today)
+            ' Pads the month to two digits so that strToday is the year followed by "MM". For
+            ' month 3 that is "03", which keeps the integer comparison below in year-then-month
+            ' order.
+            If Len(strMonth) < 2 Then strMonth = "0" & strMonth
+            strToday = Year(Date.Today) & strMonth
+            ' The key needs at least three dash-separated parts. With fewer, arCode(1) or
+            ' arCode(2) throws, and the outer Catch reports it as an invalid key. A result of "NA"
+            ' counts as an invalid period.
+            strPeriod = getKeyPeriod(arCode(1), arCode(2))
+            If strPeriod <> "NA" Then
+                ' The period must be strictly later than the current year and month, so a period
+                ' equal to this month is rejected.
+                If CInt(strPeriod) > CInt(strToday) Then
+                    isValidPeriod = True
+                Else
+                    isValidPeriod = False
+                End If
+            Else : isValidPeriod = False
+            End If
+            'validate licence code and period
+            If strKey <> strCode Then
+                isValidCode = False
+            Else
+                isValidCode = True
+            End If
+
+            'if licence code & licence period is invalid
+            If isValidPeriod = False Or isValidCode = False Then
+                MessageBox.Show("Invalid licence key.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                txtLicence.Text = ""
+            Else
+                'licence code & licence period is valid 
+                cn = New SqlCeConnection("Data Source= " & ApplicationLocation() & conStr)
+                cn.Open()
+                ' There is no WHERE clause, so every row of setting gets the new key.
+                Dim query As String = "update setting set LicenceKey=@key"
+                cmd = New SqlCeCommand(query, cn)
+                cmd.CommandText = query
+                cmd.Parameters.AddWithValue("@key", txtLicence.Text)
+                Try
+                    cmd.ExecuteNonQuery()
+                Catch eq As Exception
+                    MessageBox.Show(eq.Message)
+                Finally
+                    cmd.Dispose()
+                    cn.Close()
+                    cn.Dispose()
+                    MessageBox.Show("Licence key accepted.", "Registered", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                    txtLicence.Enabled = False
+                    btnRegister.Enabled = False
+                End Try
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show("Invalid licence key.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
+        GC.Collect()
+    End Sub
+
+    Private Sub btnVerify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim strKey, strCode, strPeriod, strMonth, strToday, strCompare, strExisting As String
+        Dim arCode() As String
+        Dim arExisting() As String
+        Dim isValidPeriod, isValidCode As Boolean
+
+        strCode = getLicenseCode(disp_imei_no)
+        strExisting = getLicenseKey()
+        arExisting = Split(strExisting, "-")
+
+        Try
+            arCode = Split(txtLicenseKey.Text, "-")
+            'validate license code
+            If Len(arCode(0)) > 12 Then
+                For i = 1 To Len(arCode(0))
+                    If i = 2 Or i = 4 Or i = 6 Or i = 8 Or i = 10 Or i = 12 Then
+                    Else
+                        strKey = strKey & Mid(arCode(0), i, 1)
+                    End If
+                Next
+            End If
+            'validate license period
+            strMonth = Month(Date.Today)
+            If Len(strMonth) < 2 Then strMonth = "0" & strMonth
+            strToday = Year(Date.Today) & strMonth
+            strPeriod = getKeyPeriod(arCode(1), arCode(2))
+            If strPeriod <> "NA" Then
+                If CInt(strPeriod) > CInt(strToday) Then
+                    isValidPeriod = True
+                Else
+                    isValidPeriod = False
+                End If
+            Else : isValidPeriod = False
+            End If
+            'validate licence code and period
+            If strKey <> strCode Then
+                isValidCode = False
+            ElseIf arExisting(0) = arCode(0) Then
+                isValidCode = False
+            Else
+                isValidCode = True
+            End If
+
+            'if licence code & licence period is invalid
+            If isValidPeriod = False Or isValidCode = False Then
+                MessageBox.Show("Invalid licence key.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+                txtLicenseKey.Text = ""
+            Else
+                'licence code & licence period is valid 
+                cn = New SqlCeConnection("Data Source= " & ApplicationLocation() & conStr)
+                cn.Open()
+                Dim query As String = "update setting set LicenceKey=@key"
+                cmd = New SqlCeCommand(query, cn)
+                cmd.CommandText = query
+                cmd.Parameters.AddWithValue("@key", txtLicenseKey.Text)
+                Try
+                    cmd.ExecuteNonQuery()
+                Catch eq As Exception
+                    MessageBox.Show(eq.Message)
+                Finally
+                    cmd.Dispose()
+                    cn.Close()
+                    cn.Dispose()
+                    MessageBox.Show("Licence key validated.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                    ' These menus are enabled again only after a key has passed both checks and
+                    ' been written.
+                    mnuVoucher.Enabled = True
+                    mnuReports.Enabled = True
+                    mnuManage.Enabled = True
+                    ShowPanel(pnlMainScr)
+                End Try
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show("Invalid licence key.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            txtLicenseKey.Text = ""
+        End Try
+        GC.Collect()
+    End Sub
+
+#End Region
+
+#Region " Backup "
+
+    Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
+        ' Backup opens only for a registered product. rdbkp is checked first so the panel starts
+        ' on the backup option.
+        If getRegistered() = True Then
+            rdbkp.Checked = True
+            ShowPanel(pnlBackup)
+        Else
+            MessageBox.Show("Please register to use this feature.", "Unregistered", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End If
+    End Sub
+
+#End Region
+
+End Class
