@@ -9,7 +9,7 @@ Public Class Common
     Private Shared cmd As New SqlCeCommand
     Private Shared drf As SqlCeDataReader
     Private Shared drf1 As SqlCeDataReader
-    Private Shared connStr As String = "\moneyControl.sdf;password=YOUR_DB_PASSWORD"
+    Friend Shared connStr As String = "\moneyControl.sdf;password=YOUR_DB_PASSWORD"
     Private Shared da As SqlCeDataAdapter
     Private Shared dt As DataTable
 

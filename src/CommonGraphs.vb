@@ -40,7 +40,7 @@ Public Class CommonGraphs
             k = fillP + (i * j)
             p = val
             graph.DrawString(xAxis(j), font, brush, k, p + 5)
-            graph.DrawLine(pen, k, p + 2, k, p - 2)
+            graph.DrawLine(pen, CInt(k), CInt(p + 2), CInt(k), CInt(p - 2))
         Next j
         ' Only the first three amounts decide between the single-axis and split-axis layouts, so
         ' yAxis needs at least three entries.
@@ -71,7 +71,7 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font2, brush, 3, p - 6)
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
             Dim un As Double = val / topP
 
@@ -79,14 +79,14 @@ Public Class CommonGraphs
                 ' 172 is a fixed pixel row. It equals val only when the picture box is 199 pixels
                 ' high (199 - 2 - 25). Bars start at x = 60 and step 60 pixels with a width of 35,
                 ' independent of the tick spacing i.
-                graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, (172 - (yAxis(j) * un)), 35, (yAxis(j) * un))
+                graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, CInt((172 - (yAxis(j) * un))), 35, CInt((yAxis(j) * un)))
                 If Not (yAxis(j) = 0) Then
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font2, brush, (j * 60) + 60, (172 - (yAxis(j) * un)))
                 End If
             Next
         Else
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, val)
-            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, val / 2, mnth, val / 2)
+            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, CInt(val / 2), mnth, CInt(val / 2))
             ' Finds the greatest integer in the array yAxis()
             Dim tallest As Integer
             For Each j In yAxis
@@ -109,7 +109,7 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font2, brush, 3, p - 6)
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
 
             '' Finds Negative integers in the array yAxis()
@@ -137,7 +137,7 @@ Public Class CommonGraphs
                         graph.DrawString("-" & (yN * j), font2, brush, 3, p - 6)
                     End If
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
 
             Dim unitP As Double = (((val / 2) / topP)) 'To plot Positive bars
@@ -147,12 +147,12 @@ Public Class CommonGraphs
                     ' 86 and 85 are fixed rows near half of 172, the zero line for the same
                     ' 199-pixel-high box. Positive bars grow up from 86, with topP mapped onto val
                     ' / 2 pixels.
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, (86 - (yAxis(j) * unitP)), 35, (yAxis(j) * unitP))
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, CInt((86 - (yAxis(j) * unitP))), 35, CInt((yAxis(j) * unitP)))
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font2, brush, (j * 60) + 60, (86 - (yAxis(j) * unitP)))
                 Else
                     ' Zero values also land here, giving a bar of zero height. topN is positive,
                     ' so for a negative amount yAxis(j) * unitN is negative.
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, (85 - (yAxis(j) * unitN)), 35, (yAxis(j) * unitN))
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, CInt((85 - (yAxis(j) * unitN))), 35, CInt((yAxis(j) * unitN)))
                     If Not (yAxis(j) = 0) Then
                         ' The amount label is drawn 10 pixels above the bar's y position (75
                         ' against 85).
@@ -205,7 +205,7 @@ Public Class CommonGraphs
             Else
                 graph.DrawString(xAxis1(j), font, bgBrush2, k, p + 5)
             End If
-            graph.DrawLine(pen, k, p + 2, k, p - 2)
+            graph.DrawLine(pen, CInt(k), CInt(p + 2), CInt(k), CInt(p - 2))
         Next
         For j = 0 To pattern - 1
             k = fillP + (i * j)
@@ -237,19 +237,19 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font, brush, 3, p - 6)
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
             Dim un As Double = val / topP
 
             For j = 0 To yAxis.Length - 1
-                graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, (172 - (yAxis(j) * un)), 25, (yAxis(j) * un))
+                graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, CInt((172 - (yAxis(j) * un))), 25, CInt((yAxis(j) * un)))
                 If Not (yAxis(j) = 0) Then
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font3, brush, (j * 30) + fillP + 5, (172 - (yAxis(j) * un)))
                 End If
             Next
         Else
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, val)
-            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, val / 2, mnth, val / 2)
+            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, CInt(val / 2), mnth, CInt(val / 2))
             ' Finds the greatest integer in the array yAxis()
             Dim tallest As Integer
             For Each j In yAxis
@@ -268,7 +268,7 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font, brush, 3, p - 6)
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
 
             '' Finds Negative integers in the array yAxis()
@@ -293,17 +293,17 @@ Public Class CommonGraphs
                         graph.DrawString("-" & (yN * j), font, brush, 3, p - 6)
                     End If
                 End If
-                graph.DrawLine(pen, k + 2, p, k - 2, p)
+                graph.DrawLine(pen, CInt(k + 2), CInt(p), CInt(k - 2), CInt(p))
             Next j
 
             Dim unitP As Double = (((val / 2) / topP)) 'To plot Positive bars
             Dim unitN As Double = (((val / 2) / topN)) 'To plot Negative bars
             For j = 0 To yAxis.Length - 1
                 If yAxis(j) > 0 Then
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, (86 - (yAxis(j) * unitP)), 25, (yAxis(j) * unitP))
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, CInt((86 - (yAxis(j) * unitP))), 25, CInt((yAxis(j) * unitP)))
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font3, brush, (j * 30) + fillP + 5, (86 - (yAxis(j) * unitP)))
                 Else
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, (85 - (yAxis(j) * unitN)), 25, (yAxis(j) * unitN))
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, CInt((85 - (yAxis(j) * unitN))), 25, CInt((yAxis(j) * unitN)))
                     If Not (yAxis(j) = 0) Then
                         graph.DrawString(Common.getCurrency & " " & yAxis(j), font3, brush, (j * 30) + fillP + 5, (75 - (yAxis(j) * unitN)))
                     End If
@@ -536,9 +536,9 @@ Public Class CommonGraphs
             k = fillP + (i * j)
             p = height
             graph.DrawString(xAxis(j), font, brush, k, p + 5)
-            graph.DrawLine(pen, k, p + 2, k, p - 2)
+            graph.DrawLine(pen, CInt(k), CInt(p + 2), CInt(k), CInt(p - 2))
             ' Draws a light vertical grid line from each month tick to the top of the frame.
-            graph.DrawLine(penDots, k, p - 2, k, p - height)
+            graph.DrawLine(penDots, CInt(k), CInt(p - 2), CInt(k), CInt(p - height))
         Next j
 
         graph.DrawString("Legends: ", font, brush, fillP, height + 15)
@@ -551,7 +551,7 @@ Public Class CommonGraphs
         If isNegGrp(income, expense, saving) = True Then
             '' For Negative Bars 
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, height)
-            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, height / 2, mnth, height / 2)
+            graph.DrawRectangle(New Pen(Color.Black, 1), fillP, CInt(height / 2), mnth, CInt(height / 2))
             Dim tallest As Integer = maxpoint(tallestBar(income, expense, saving))
             Dim yS As Double = tallest / 2 'Y-Axis increment unit
             Dim fillA As Integer = height / 2 / 2 'Height unit of Y-Axis
@@ -563,9 +563,9 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font, brush, 3, yPos - 6)
                 End If
-                graph.DrawLine(pen, xPos + 2, yPos, xPos - 2, yPos)
+                graph.DrawLine(pen, CInt(xPos + 2), CInt(yPos), CInt(xPos - 2), CInt(yPos))
                 If Not (j = 0) Then
-                    graph.DrawLine(penDots, xPos + 2, yPos, xPos + mnth - 1, yPos)
+                    graph.DrawLine(penDots, CInt(xPos + 2), CInt(yPos), CInt(xPos + mnth - 1), CInt(yPos))
                 End If
             Next j
 
@@ -584,9 +584,9 @@ Public Class CommonGraphs
                         graph.DrawString("-" & (yN * j), font, brush, 3, yPos2 - 6)
                     End If
                 End If
-                graph.DrawLine(pen, xPos2 + 2, yPos2, xPos2 - 2, yPos2)
+                graph.DrawLine(pen, CInt(xPos2 + 2), CInt(yPos2), CInt(xPos2 - 2), CInt(yPos2))
                 If Not (j = 0) Then
-                    graph.DrawLine(penDots, xPos2 + 2, yPos2, xPos2 + mnth - 1, yPos2)
+                    graph.DrawLine(penDots, CInt(xPos2 + 2), CInt(yPos2), CInt(xPos2 + mnth - 1), CInt(yPos2))
                 End If
             Next j
 
@@ -606,7 +606,7 @@ Public Class CommonGraphs
                     incomeBarY2 = (height / 2) - ((income(j)) * unitBarP)
                 End If
                 incomeList.Add(New Point(incomeBarX, incomeBarY2))
-                graph.FillEllipse(brush, incomeBarX - 2, incomeBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(incomeBarX - 2), CInt(incomeBarY2 - 2), 3, 3)
             Next
             'Draw lines with points incomeList
             incomeArr = incomeList.ToArray
@@ -623,7 +623,7 @@ Public Class CommonGraphs
                     expenseBarY2 = (height / 2) - ((expense(j)) * unitBarP)
                 End If
                 expenseList.Add(New Point(expenseBarX, expenseBarY2))
-                graph.FillEllipse(brush, expenseBarX - 2, expenseBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(expenseBarX - 2), CInt(expenseBarY2 - 2), 3, 3)
             Next
             'Draw lines with points expenseList
             expenseArr = expenseList.ToArray
@@ -640,7 +640,7 @@ Public Class CommonGraphs
                     savingsBarY2 = (height / 2) - ((saving(j)) * unitBarP)
                 End If
                 savingList.Add(New Point(savingBarX, savingsBarY2))
-                graph.FillEllipse(brush, savingBarX - 2, savingsBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(savingBarX - 2), CInt(savingsBarY2 - 2), 3, 3)
             Next
             'Draw lines with points savingList
             savingArr = savingList.ToArray
@@ -663,9 +663,9 @@ Public Class CommonGraphs
                 Else
                     graph.DrawString((yS * j), font, brush, 3, yPos - 6)
                 End If
-                graph.DrawLine(pen, xPos + 2, yPos, xPos - 2, yPos)
+                graph.DrawLine(pen, CInt(xPos + 2), CInt(yPos), CInt(xPos - 2), CInt(yPos))
                 If Not (j = 0) Then
-                    graph.DrawLine(penDots, xPos + 2, yPos, xPos + mnth - 1, yPos)
+                    graph.DrawLine(penDots, CInt(xPos + 2), CInt(yPos), CInt(xPos + mnth - 1), CInt(yPos))
                 End If
             Next j
 
@@ -681,7 +681,7 @@ Public Class CommonGraphs
                 incomeBarX = fillP + (i * j)
                 incomeBarY2 = height - (income(j) * unit)
                 incomeList.Add(New Point(incomeBarX, incomeBarY2))
-                graph.FillEllipse(brush, incomeBarX - 2, incomeBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(incomeBarX - 2), CInt(incomeBarY2 - 2), 3, 3)
             Next
             'Draw lines with points incomeList
             incomeArr = incomeList.ToArray
@@ -694,7 +694,7 @@ Public Class CommonGraphs
                 expenseBarX = fillP + (i * j)
                 expenseBarY2 = height - (expense(j) * unit)
                 expenseList.Add(New Point(expenseBarX, expenseBarY2))
-                graph.FillEllipse(brush, expenseBarX - 2, expenseBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(expenseBarX - 2), CInt(expenseBarY2 - 2), 3, 3)
             Next
             'Draw lines with points expenseList
             expenseArr = expenseList.ToArray
@@ -707,7 +707,7 @@ Public Class CommonGraphs
                 savingBarX = fillP + (i * j)
                 savingsBarY2 = height - (saving(j) * unit)
                 savingList.Add(New Point(savingBarX, savingsBarY2))
-                graph.FillEllipse(brush, savingBarX - 2, savingsBarY2 - 2, 3, 3)
+                graph.FillEllipse(brush, CInt(savingBarX - 2), CInt(savingsBarY2 - 2), 3, 3)
             Next
             'Draw lines with points savingList
             savingArr = savingList.ToArray

@@ -194,7 +194,7 @@ Partial Public Class Form1
         ShowPanel(pnlMainScr)
     End Sub
 
-    Private Sub lnkAbount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lnkAbount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         ShowPanel(pnlAbout)
     End Sub
 
@@ -327,7 +327,7 @@ Partial Public Class Form1
         GC.Collect()
     End Sub
 
-    Private Sub btnVerify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnVerify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerify.Click
         Dim strKey, strCode, strPeriod, strMonth, strToday, strCompare, strExisting As String
         Dim arCode() As String
         Dim arExisting() As String
