@@ -46,9 +46,17 @@ Public Class Harness
         Return f
     End Function
 
+    ''' <summary>File names that the next file dialogs take, in order; a dialog with none left is cancelled.</summary>
+    Public Shared ReadOnly FileNames As New Queue(Of String)
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
     ''' <summary>
     ''' Runs the action; every MessageBox it shows is recorded as {caption, message} and closed with
-    ''' the next of the answers (OK once they run out).
+    ''' the next of the answers (OK once they run out). A Save or Open file dialog takes the next of FileNames and
+    ''' is recorded as {title, file name}.
     ''' </summary>
     Public Shared Function Boxes(ByVal action As Action, ParamArray answers() As DialogResult) As List(Of String())
         Dim seen As New List(Of String())
@@ -59,7 +67,17 @@ Public Class Harness
             Sub()
                 For Each box As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
                     Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    If text IsNot Nothing AndAlso box.Visible AndAlso closed.Add(box) Then
+                    If box.GetType().Name = "DialogForm" AndAlso box.Visible AndAlso closed.Add(box) Then
+                        Dim buttons = AllControls(box).OfType(Of Button)()
+                        If FileNames.Count = 0 Then
+                            seen.Add({box.Text, ""})
+                            buttons.First(Function(b) b.Text = "Cancel").PerformClick()
+                        Else
+                            seen.Add({box.Text, FileNames.Peek()})
+                            AllControls(box).OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ElementAt(1).Text = FileNames.Dequeue()
+                            buttons.First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+                        End If
+                    ElseIf text IsNot Nothing AndAlso box.Visible AndAlso closed.Add(box) Then
                         seen.Add({box.Text, CStr(text.GetValue(box))})
                         box.DialogResult = If(queue.Count > 0, queue.Dequeue(), DialogResult.OK)
                         box.Close()
