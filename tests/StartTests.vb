@@ -46,7 +46,7 @@ Public Class StartTests
             f.mnuRegister.PerformClick()
             Assert.True(f.pnlRegister.Visible)
             Assert.Equal("0", f.lblIMEINo.Text)
-            f.txtLicence.Text = "0000000000000000-EB-SIPKJADY"
+            f.txtLicence.Text = "0000000000000000-AAA-BBBBBBBB"
             Dim boxes = Harness.Boxes(Sub() f.btnRegister.PerformClick())
             Assert.Equal({"Notification", "Invalid licence key."}, boxes.Single())
             Assert.IsType(Of DBNull)(Harness.Sql("select LicenceKey from Setting"))
