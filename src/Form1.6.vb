@@ -199,7 +199,7 @@ Partial Public Class Form1
         GC.Collect()
     End Sub
 
-    Private Sub mnuBudgetView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBudgetView.Click
+    Private Sub mnuBudgetView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBudgetView.Click, pctbudget.Click
         ' Budget viewing is available only to registered users.
         If Common.getRegistered() = True Then
             TabControl2.SelectedIndex = 0

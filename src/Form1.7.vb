@@ -5,6 +5,114 @@ Partial Public Class Form1
 
 #Region " Budget "
 
+    Private Sub mnuBudgetNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBudgetNew.Click
+        'open the new budget panel as a plain new entry
+        TabControl2.SelectedIndex = 0
+        lblNewBudget.Text = "New Budget"
+        btnBgNew.Text = "Submit"
+        bgid = 0
+        addbg = False
+        txtBgAmt.Text = ""
+        fillSubAccCombo(cmbBgAcc, "3,4,5")
+        fillMonthCombo(cmbBgMth)
+        fillYearCombo(cmbBgYr, 0)
+        ShowPanel(pnlNewBudget)
+    End Sub
+
+    Private Sub TabControl2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl2.SelectedIndexChanged
+        'auto budget tab opens on this month & year
+        If TabControl2.SelectedIndex = 1 Then
+            pnlABg.Visible = False
+            ' loading keeps the combos from listing the accounts while they are filled.
+            loading = True
+            fillMonthCombo(cmbABgMn)
+            fillYearCombo(cmbABgYr, 0)
+            loading = False
+            showAutoBudget()
+        End If
+    End Sub
+
+    Private Sub cmbABgMn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbABgMn.SelectedIndexChanged, cmbABgYr.SelectedIndexChanged
+        If loading = False Then
+            showAutoBudget()
+        End If
+    End Sub
+
+    Private Sub showAutoBudget()
+        'list budget accounts with their budget for the chosen month & year
+        Dim abgCmd As SqlCeCommand
+        Dim amt As Decimal
+        cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+        cn.Open()
+        Dim itmx As New ListViewItem()
+        Dim sql As String = "SELECT Account_ID, Account_Name FROM Account where Account_Parent_ID in (3, 4, 5) order by Account_Name"
+        abgCmd = New SqlCeCommand(sql, cn)
+        abgCmd.CommandType = CommandType.Text
+        dr = abgCmd.ExecuteReader(CommandBehavior.Default)
+        MyList.Clear()
+        Me.lstABg.Clear()
+        Me.lstABg.CheckBoxes = True
+        Me.lstABg.FullRowSelect = True
+        Me.lstABg.Columns.Add("Account", 130, HorizontalAlignment.Left)
+        ' This zero-width column holds Account_ID. btnABg_Click reads it from SubItems(1).
+        Me.lstABg.Columns.Add("", 0, HorizontalAlignment.Left)
+        Me.lstABg.Columns.Add("Amount", 80, HorizontalAlignment.Left)
+        Me.lstABg.View = View.Details
+        Do While dr.Read()
+            amt = Common.getBudgetAmt(dr(0), cmbABgMn.SelectedItem, cmbABgYr.SelectedItem)
+            itmx = New ListViewItem(dr(1).ToString)
+            itmx.SubItems.Add(dr(0).ToString)
+            itmx.SubItems.Add(amt.ToString)
+            Me.lstABg.Items.Add(itmx)
+            ' One entry per account as getMyListAmt reads it: id|name|amount.
+            MyList.Add(dr(0) & "|" & dr(1) & "|" & amt)
+            itmx = Nothing
+        Loop
+        dr.Close()
+        cn.Close()
+        cn.Dispose()
+        GC.Collect()
+    End Sub
+
+    Private Sub mnuContextABgUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContextABgUpd.Click
+        Try
+            ' With no focused row this throws, and the catch below reports "No record selected."
+            sid_abg = lstABg.FocusedItem.SubItems(1).Text
+            lblPnlBgAcc.Text = lstABg.FocusedItem.SubItems(0).Text
+            txtABg.Text = lstABg.FocusedItem.SubItems(2).Text
+            pnlABg.Visible = True
+        Catch ex As Exception
+            MessageBox.Show("No record selected.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
+    End Sub
+
+    Private Sub btnPnlABg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPnlABg.Click
+        'set the new amount of the account in MyList and the list
+        If Trim(txtABg.Text) = "" Then
+            MessageBox.Show("Enter Amount.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        ElseIf Not IsNumeric(txtABg.Text) Then
+            MessageBox.Show("Enter a valid amount.", "Invalid Amount", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            txtABg.Text = ""
+        ElseIf txtABg.Text = 0 Then
+            MessageBox.Show("Enter a valid amount.", "Invalid Amount", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Else
+            For i As Integer = 0 To MyList.Count - 1
+                Dim bgbudget() As String = Split(MyList(i), "|")
+                If bgbudget(0) = sid_abg Then
+                    MyList(i) = bgbudget(0) & "|" & bgbudget(1) & "|" & txtABg.Text
+                End If
+            Next
+            For Each itmx As ListViewItem In lstABg.Items
+                If itmx.SubItems(1).Text = sid_abg Then
+                    itmx.SubItems(2).Text = txtABg.Text
+                    itmx.Checked = True
+                End If
+            Next
+            pnlABg.Visible = False
+        End If
+        GC.Collect()
+    End Sub
+
     Private Sub mnuContextBgUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextBgUpdate.Click
         Try
             Dim costr, mth As String
