@@ -182,7 +182,7 @@ Public Class Common
             If fromdt <> "" And todt <> "" Then
                 str = "SELECT * FROM Ledger where Ledger_Account_ID in(" & acid & ") and (Ledger_Date between @fromdt and @todt)"
             Else
-                str = "SELECT * FROM Ledger where Ledger_Account_ID in (@accid)"
+                str = "SELECT * FROM Ledger where Ledger_Account_ID in (" & acid & ")"
             End If
             cmd = New SqlCeCommand(str, cnn)
             cmd.CommandType = CommandType.Text
