@@ -11,6 +11,8 @@ Partial Public Class Form1
         lblAc.Text = ""
         lblaccf.Visible = False
         lblaccfa.Text = ""
+        dtAcc1.Value = Today
+        dtAcc2.Value = Today
         ShowPanel(pnlAccount)
     End Sub
 
@@ -49,10 +51,10 @@ Partial Public Class Form1
         Me.lstAcc.FullRowSelect = True
         ' The zero-width first column keeps Ledger_ID for Update... and Delete.
         Me.lstAcc.Columns.Add("", 0, HorizontalAlignment.Left)
-        Me.lstAcc.Columns.Add("Date", 62, HorizontalAlignment.Left)
-        Me.lstAcc.Columns.Add("Particulars", 75, HorizontalAlignment.Left)
-        Me.lstAcc.Columns.Add("Debit", 48, HorizontalAlignment.Right)
-        Me.lstAcc.Columns.Add("Credit", 48, HorizontalAlignment.Right)
+        Me.lstAcc.Columns.Add("Date", 60, HorizontalAlignment.Left)
+        Me.lstAcc.Columns.Add("Particulars", 70, HorizontalAlignment.Left)
+        Me.lstAcc.Columns.Add("Debit", 45, HorizontalAlignment.Right)
+        Me.lstAcc.Columns.Add("Credit", 45, HorizontalAlignment.Right)
         Me.lstAcc.View = View.Details
         Dim itmx As ListViewItem
         Do While dr.Read()
@@ -99,6 +101,8 @@ Partial Public Class Form1
         lblgt.Text = ""
         lblgrcf.Visible = False
         lblgrcfa.Text = ""
+        dtgrp1.Value = Today
+        dtgrp2.Value = Today
         ShowPanel(pnlGroup)
     End Sub
 
@@ -139,10 +143,10 @@ Partial Public Class Form1
         Me.lstGrp.Clear()
         Me.lstGrp.FullRowSelect = True
         Me.lstGrp.Columns.Add("", 0, HorizontalAlignment.Left)
-        Me.lstGrp.Columns.Add("Date", 62, HorizontalAlignment.Left)
-        Me.lstGrp.Columns.Add("Account", 75, HorizontalAlignment.Left)
-        Me.lstGrp.Columns.Add("Debit", 48, HorizontalAlignment.Right)
-        Me.lstGrp.Columns.Add("Credit", 48, HorizontalAlignment.Right)
+        Me.lstGrp.Columns.Add("Date", 60, HorizontalAlignment.Left)
+        Me.lstGrp.Columns.Add("Account", 70, HorizontalAlignment.Left)
+        Me.lstGrp.Columns.Add("Debit", 45, HorizontalAlignment.Right)
+        Me.lstGrp.Columns.Add("Credit", 45, HorizontalAlignment.Right)
         Me.lstGrp.View = View.Details
         Dim itmx As ListViewItem
         Do While dr.Read()
