@@ -115,6 +115,11 @@ Partial Public Class Form1
         If checkVoucher(cmbCFA, cmbCTA, txtCAmt) = True Then
             frac = cmbCFA.SelectedValue
             toac = cmbCTA.SelectedValue
+            ' An entry opened from a report (Update...) is changed, not added.
+            If lid1 <> 0 Then
+                updateVoucher(txtCAmt.Text, CDtPicker.Value.Date, "Fund Transfer")
+                Exit Sub
+            End If
             Dim tid As Integer = Common.getMaxTrans()
             addLedger(tid, toac, "Ledger_Debit", txtCAmt.Text, CDtPicker.Value.Date, "Fund Transfer", 1)
             addLedger(tid, frac, "Ledger_Credit", txtCAmt.Text, CDtPicker.Value.Date, "Fund Transfer", 1)
@@ -179,6 +184,10 @@ Partial Public Class Form1
             If vtype = "P" Then ttype = 3
             frac = CMBRPFA.SelectedValue
             toac = CMBRPTA.SelectedValue
+            If lid1 <> 0 Then
+                updateVoucher(txtRPAmt.Text, RPDtpicker.Value.Date, txtMemo.Text)
+                Exit Sub
+            End If
             Dim tid As Integer = Common.getMaxTrans()
             addLedger(tid, toac, "Ledger_Debit", txtRPAmt.Text, RPDtpicker.Value.Date, txtMemo.Text, ttype)
             addLedger(tid, frac, "Ledger_Credit", txtRPAmt.Text, RPDtpicker.Value.Date, txtMemo.Text, ttype)

@@ -176,6 +176,100 @@ Partial Public Class Form1
 
 #Region " Report Entries "
 
+    Private Sub mnuContextUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextUpdate.Click
+        Try
+            Dim lid, ttype, dlid, clid, deb, cre As Integer
+            Dim amt, memo As String
+            Dim vdate As Date
+            If blnacc = True Then
+                lid = lstAcc.FocusedItem.SubItems(0).Text
+            Else
+                lid = lstGrp.FocusedItem.SubItems(0).Text
+            End If
+            cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+            cn.Open()
+            cmd = New SqlCeCommand("SELECT t.Trans_Type, l.Ledger_ID, l.Ledger_Account_ID, l.Ledger_Date, l.Ledger_Debit, l.Ledger_Memo FROM Transactions t inner join Ledger l on l.Ledger_ID = t.Trans_Ledger_ID " & _
+                                   "where t.Trans_ID in (select Trans_ID from Transactions where Trans_Ledger_ID=@lid)", cn)
+            cmd.Parameters.AddWithValue("@lid", lid)
+            dr = cmd.ExecuteReader(CommandBehavior.Default)
+            Do While dr.Read()
+                ttype = dr(0)
+                ' The debit row is the account the money went to, the credit row the one it came from.
+                If IsDBNull(dr(4)) Then
+                    clid = dr(1)
+                    cre = dr(2)
+                Else
+                    dlid = dr(1)
+                    deb = dr(2)
+                    amt = dr(4).ToString
+                End If
+                vdate = dr(3)
+                memo = dr(5).ToString
+            Loop
+            dr.Close()
+            cn.Close()
+            Select Case ttype
+                Case 1
+                    mnuContra_Click(sender, e)
+                    cmbCFA.SelectedValue = cre
+                    cmbCTA.SelectedValue = deb
+                    txtCAmt.Text = amt
+                    CDtPicker.Value = vdate
+                Case 2, 3
+                    If ttype = 2 Then
+                        mnuRecipt_Click(sender, e)
+                    Else
+                        mnuPayment_Click(sender, e)
+                    End If
+                    CMBRPFA.SelectedValue = cre
+                    CMBRPTA.SelectedValue = deb
+                    txtRPAmt.Text = amt
+                    RPDtpicker.Value = vdate
+                    txtMemo.Text = memo
+                Case Else
+                    MessageBox.Show("Re-enter the opening balance from Setup > Edit/Delete Accounts.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                    Exit Sub
+            End Select
+            ' The voucher screen's menu handler cleared them; Submit now changes these two rows.
+            lid1 = dlid
+            lid2 = clid
+        Catch ex As Exception
+            MessageBox.Show("No record selected.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+        End Try
+        GC.Collect()
+    End Sub
+
+    Private Sub updateVoucher(ByVal amt As Decimal, ByVal vdate As Date, ByVal memo As String)
+        'Submit on an entry opened from a report changes its two ledger rows
+        cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+        cn.Open()
+        cmd = New SqlCeCommand("update Ledger set Ledger_Account_ID=@accid, Ledger_Date=@dt, Ledger_Debit=@amt, Ledger_Memo=@memo where Ledger_ID=@id", cn)
+        cmd.Parameters.AddWithValue("@accid", toac)
+        cmd.Parameters.AddWithValue("@dt", vdate)
+        cmd.Parameters.AddWithValue("@amt", amt)
+        cmd.Parameters.AddWithValue("@memo", memo)
+        cmd.Parameters.AddWithValue("@id", lid1)
+        cmd.ExecuteNonQuery()
+        cmd = New SqlCeCommand("update Ledger set Ledger_Account_ID=@accid, Ledger_Date=@dt, Ledger_Credit=@amt, Ledger_Memo=@memo where Ledger_ID=@id", cn)
+        cmd.Parameters.AddWithValue("@accid", frac)
+        cmd.Parameters.AddWithValue("@dt", vdate)
+        cmd.Parameters.AddWithValue("@amt", amt)
+        cmd.Parameters.AddWithValue("@memo", memo)
+        cmd.Parameters.AddWithValue("@id", lid2)
+        cmd.ExecuteNonQuery()
+        cn.Close()
+        lid1 = 0
+        lid2 = 0
+        MessageBox.Show("Voucher updated.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        If blnacc = True Then
+            ShowPanel(pnlAccount)
+            btnAcc_Click(Nothing, EventArgs.Empty)
+        Else
+            ShowPanel(pnlGroup)
+            bntGrp_Click(Nothing, EventArgs.Empty)
+        End If
+    End Sub
+
     Private Sub mnuContextDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextDelete.Click
         Try
             Dim lid As Integer
@@ -193,7 +287,8 @@ Partial Public Class Form1
                 cmd.Parameters.AddWithValue("@lid", lid)
                 Dim tid As Integer = cmd.ExecuteScalar
                 ' The whole voucher goes: its ledger rows, then its Transactions rows.
-                cmd = New SqlCeCommand("delete from Ledger where Ledger_ID in (select Trans_Ledger_ID from Transactions where Trans_ID=@tid)", cn)
+                cmd = New SqlCeCommand("delete from Ledger where Ledger_ID=@lid or Ledger_ID in (select Trans_Ledger_ID from Transactions where Trans_ID=@tid)", cn)
+                cmd.Parameters.AddWithValue("@lid", lid)
                 cmd.Parameters.AddWithValue("@tid", tid)
                 cmd.ExecuteNonQuery()
                 cmd = New SqlCeCommand("delete from Transactions where Trans_ID=@tid", cn)

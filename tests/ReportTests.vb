@@ -125,6 +125,49 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub UpdateChangesBothRowsOfTheVoucher()
+        Using f = Books()
+            f.mnuReportAcc.PerformClick()
+            f.AccRD3.Checked = True
+            f.cmbAcc.SelectedValue = 9
+            f.btnAcc.PerformClick()
+            f.lstAcc.Items(1).Focused = True
+            f.mnuContextUpdate.PerformClick()
+            Assert.True(f.pnlRPVoucher.Visible)
+            Assert.Equal("Payment Voucher Form", f.lblVheading.Text)
+            Assert.Equal({9, 12}, {f.CMBRPFA.SelectedValue, f.CMBRPTA.SelectedValue})
+            Assert.Equal({"100", "Rent paid"}, {f.txtRPAmt.Text, f.txtMemo.Text})
+            Assert.Equal({6, 5}, {Harness.Field(f, "lid1"), Harness.Field(f, "lid2")})
+            f.CMBRPFA.SelectedValue = 10
+            f.CMBRPTA.SelectedValue = 14
+            f.txtRPAmt.Text = "150"
+            Dim boxes = Harness.Boxes(Sub() f.bntPRVoucher.PerformClick())
+            Assert.Equal({"Success", "Voucher updated."}, boxes.Single())
+            Assert.Equal("14|150||Rent paid", Harness.Sql("select Ledger_Account_ID || '|' || Ledger_Debit || '|' || ifnull(Ledger_Credit, '') || '|' || Ledger_Memo from Ledger where Ledger_ID = 6"))
+            Assert.Equal("10||150", Harness.Sql("select Ledger_Account_ID || '|' || ifnull(Ledger_Debit, '') || '|' || Ledger_Credit from Ledger where Ledger_ID = 5"))
+            Assert.Equal(12L, Harness.Sql("select count(*) from Ledger"))
+            Assert.Equal(0, Harness.Field(f, "lid1"))
+            Assert.True(f.pnlAccount.Visible)
+            Assert.Equal(2, f.lstAcc.Items.Count)
+            ' A contra from the group report returns there.
+            f.mnuReportGrp.PerformClick()
+            f.grpRD3.Checked = True
+            f.cmbGrp.SelectedValue = 1
+            f.bntGrp.PerformClick()
+            f.lstGrp.Items(0).Focused = True
+            f.mnuContextUpdate.PerformClick()
+            Assert.True(f.pnlContra.Visible)
+            Assert.Equal({10, 9}, {f.cmbCFA.SelectedValue, f.cmbCTA.SelectedValue})
+            f.txtCAmt.Text = "250"
+            Harness.Boxes(Sub() f.btnAddContra.PerformClick())
+            Assert.Equal(250L, Harness.Sql("select Ledger_Credit from Ledger where Ledger_ID = 3"))
+            Assert.Equal(250L, Harness.Sql("select Ledger_Debit from Ledger where Ledger_ID = 4"))
+            Assert.True(f.pnlGroup.Visible)
+            Assert.EndsWith(" 1250", f.lblgt.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrialBalanceColumnsAgreeAndSave()
         Using f = Books()
             f.mnuBalSheet.PerformClick()
