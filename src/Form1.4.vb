@@ -19,6 +19,11 @@ Partial Public Class Form1
             lblDID.Text = disp_imei_no
             lblVerCD.Text = getVerificationcode()
             ShowPanel(pnlVerify)
+        ElseIf Common.chkLogin() = True And Common.getLogin() = True Then
+            mnuVoucher.Enabled = False
+            mnuReports.Enabled = False
+            mnuManage.Enabled = False
+            ShowPanel(pnlLogin)
         Else
             ShowPanel(pnlMainScr)
         End If

@@ -178,7 +178,7 @@ Partial Public Class Form1
 
 #Region " Menu Event "
 
-    Private Sub mnuCalcTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalcTip.Click
+    Private Sub mnuCalcTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCalcTip.Click, pctcalc.Click
         ShowPanel(pnlCalcTip)
         txtBillAmt.Text = ""
         rdTip1.Checked = True
@@ -411,7 +411,7 @@ Partial Public Class Form1
 
 #Region " Backup "
 
-    Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click
+    Private Sub mnuRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestore.Click, pctbackup.Click
         ' Backup opens only for a registered product. rdbkp is checked first so the panel starts
         ' on the backup option.
         If getRegistered() = True Then
@@ -420,6 +420,209 @@ Partial Public Class Form1
         Else
             MessageBox.Show("Please register to use this feature.", "Unregistered", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
         End If
+    End Sub
+
+    Private Sub btnBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackup.Click
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Try
+            lblRstBkStat.Text = "Creating backup..."
+            lblRstBkStat.Visible = True
+            PgBar.Value = 0
+            PgBar.Visible = True
+            pnlBackup.Refresh()
+            ' A connection left open keeps its latest writes in the -wal file beside the database;
+            ' closing the form's last one and collecting the lost ones writes them into the database.
+            If Not cn Is Nothing Then cn.Close()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+            IO.File.Copy(cn.DataSource, SaveFileDialog1.FileName, True)
+            PgBar.Value = 50
+            ' The copy keeps everything; the other two options then clear the data, and the last
+            ' one also the user's accounts (the eight groups have no parent).
+            If rdbckall.Checked = True Or rdbckallac.Checked = True Then
+                cn.Open()
+                cmd = New SqlCeCommand("delete from Ledger", cn)
+                cmd.ExecuteNonQuery()
+                cmd = New SqlCeCommand("delete from Transactions", cn)
+                cmd.ExecuteNonQuery()
+                cmd = New SqlCeCommand("delete from Budget", cn)
+                cmd.ExecuteNonQuery()
+                If rdbckallac.Checked = True Then
+                    cmd = New SqlCeCommand("delete from Account where Account_Parent_ID <> 0", cn)
+                    cmd.ExecuteNonQuery()
+                End If
+                cn.Close()
+            End If
+            PgBar.Value = 100
+            lblRstBkStat.Text = "Backup created."
+            MessageBox.Show("Backup saved to " & SaveFileDialog1.FileName & ".", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        Catch ex As Exception
+            lblRstBkStat.Text = "Backup failed."
+            MessageBox.Show("Backup failed. " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+        PgBar.Visible = False
+        GC.Collect()
+    End Sub
+
+    Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
+        Dim msg As DialogResult = MessageBox.Show("Restore replaces all your data with the backup. Are you sure?", "Confirm Restore", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+        If msg <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Try
+            lblRstBkStat.Text = "Restoring..."
+            lblRstBkStat.Visible = True
+            PgBar.Value = 0
+            PgBar.Visible = True
+            pnlBackup.Refresh()
+            ' Closed as for Backup, so no connection writes the old -wal into the restored file;
+            ' a -wal or -shm file still there belongs to the old database.
+            If Not cn Is Nothing Then cn.Close()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+            IO.File.Copy(OpenFileDialog1.FileName, cn.DataSource, True)
+            IO.File.Delete(cn.DataSource & "-wal")
+            IO.File.Delete(cn.DataSource & "-shm")
+            PgBar.Value = 100
+            lblRstBkStat.Text = "Data restored."
+            MessageBox.Show("Data restored from " & OpenFileDialog1.FileName & ".", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        Catch ex As Exception
+            lblRstBkStat.Text = "Restore failed."
+            MessageBox.Show("Restore failed. " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+        PgBar.Visible = False
+        GC.Collect()
+    End Sub
+
+#End Region
+
+#Region " Login "
+
+    Private Function getLoginItem(ByVal col As String) As String
+        'one column of the one Login row
+        cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+        cn.Open()
+        cmd = New SqlCeCommand("SELECT " & col & " FROM Login", cn)
+        getLoginItem = Convert.ToString(cmd.ExecuteScalar)
+        cn.Close()
+    End Function
+
+    Private Sub mnuLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogin.Click
+        ShowPanel(pnlLoginSetup)
+        chkLogin.Checked = Common.chkLogin() And Common.getLogin()
+        txtPass.Text = ""
+        txtCPass.Text = ""
+        txtQues.Text = getLoginItem("Login_Question")
+        txtAns.Text = ""
+    End Sub
+
+    Private Sub btnLoginSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoginSetup.Click
+        Dim sql As String
+        If chkLogin.Checked = True Then
+            If txtPass.Text = "" Then
+                MessageBox.Show("Enter Password.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            ElseIf txtCPass.Text = "" Then
+                MessageBox.Show("Confirm Password.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            ElseIf txtCPass.Text <> txtPass.Text Then
+                MessageBox.Show("Password and confirm password do not match.", "Invalid Password", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                txtCPass.Text = ""
+                Exit Sub
+            ElseIf Trim(txtQues.Text) = "" Then
+                MessageBox.Show("Enter Security Question.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            ElseIf Trim(txtAns.Text) = "" Then
+                MessageBox.Show("Enter Security Answer.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                Exit Sub
+            End If
+        End If
+        cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+        cn.Open()
+        If chkLogin.Checked = True Then
+            'the one Login row is written afresh
+            cmd = New SqlCeCommand("delete from Login", cn)
+            cmd.ExecuteNonQuery()
+            sql = "INSERT INTO Login (Login_ID, Login_Enable, Login_Password, Login_Question, Login_Answer) values (1, 'Y', @pass, @ques, @ans)"
+            cmd = New SqlCeCommand(sql, cn)
+            cmd.Parameters.AddWithValue("@pass", txtPass.Text)
+            cmd.Parameters.AddWithValue("@ques", Trim(txtQues.Text))
+            cmd.Parameters.AddWithValue("@ans", Trim(txtAns.Text))
+            cmd.ExecuteNonQuery()
+            MessageBox.Show("Login enabled.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        Else
+            cmd = New SqlCeCommand("update Login set Login_Enable = 'N'", cn)
+            cmd.ExecuteNonQuery()
+            MessageBox.Show("Login disabled.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        End If
+        cn.Close()
+        txtPass.Text = ""
+        txtCPass.Text = ""
+        GC.Collect()
+    End Sub
+
+    Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
+        If txtLogin.Text = getLoginItem("Login_Password") Then
+            mnuVoucher.Enabled = True
+            mnuReports.Enabled = True
+            mnuManage.Enabled = True
+            ShowPanel(pnlMainScr)
+        Else
+            MessageBox.Show("Wrong password.", "Login", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End If
+        txtLogin.Text = ""
+    End Sub
+
+    Private Sub lnkFPass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkFPass.Click
+        lblFPQues.Text = getLoginItem("Login_Question")
+        txtFPAns.Text = ""
+        lblFPAns.Visible = False
+        pnlFPass1.Visible = True
+    End Sub
+
+    Private Sub btnFPSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFPSubmit.Click
+        If Trim(txtFPAns.Text) = getLoginItem("Login_Answer") Then
+            cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+            cn.Open()
+            cmd = New SqlCeCommand("update Login set Login_Enable = 'N'", cn)
+            cmd.ExecuteNonQuery()
+            cn.Close()
+            pnlFPass1.Visible = False
+            mnuVoucher.Enabled = True
+            mnuReports.Enabled = True
+            mnuManage.Enabled = True
+            MessageBox.Show("Login is off. Set a new password.", "Reset Password", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            mnuLogin_Click(sender, e)
+        Else
+            lblFPAns.Text = "Wrong"
+            lblFPAns.Visible = True
+        End If
+    End Sub
+
+    Private Sub btnFPReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFPReset.Click
+        pnlFPass1.Visible = False
+    End Sub
+
+#End Region
+
+#Region " Currency "
+
+    Private Sub pctcurrency_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctcurrency.Click
+        ShowPanel(pnlCurrency)
+    End Sub
+
+#End Region
+
+#Region " Help "
+
+    Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click, pcthelp.Click
+        ' The page opens in the device's browser, as the shell would open it.
+        Try
+            Common.CreateProcess("\Windows\iexplore.exe", Common.ApplicationLocation() & "\help.htm", IntPtr.Zero, IntPtr.Zero, 0, 0, IntPtr.Zero, IntPtr.Zero, Nothing, New ProcessInfo())
+        Catch ex As Exception
+            MessageBox.Show("Help could not be opened.", "Help", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
     End Sub
 
 #End Region
