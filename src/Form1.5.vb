@@ -382,7 +382,7 @@ Partial Public Class Form1
 #Region " Yearly Report "
 
     Private Sub getMonthIncExp(ByVal mth As Integer, ByVal yr As Integer, ByRef inc As Decimal, ByRef exp As Decimal)
-        'income through its credits, expense as the monthly report counts it
+        'income and expense as the monthly report counts them
         Dim fromdt As String = CStr(New Date(yr, mth, 1))
         Dim todt As String = CStr(New Date(yr, mth, Date.DaysInMonth(yr, mth)))
         inc = 0
@@ -393,7 +393,8 @@ Partial Public Class Form1
         dr = cmd.ExecuteReader(CommandBehavior.Default)
         Do While dr.Read()
             If dr(1) = 4 Then
-                inc = inc + Common.getLoanIncomeBalance(dr(0), fromdt, todt)
+                ' Income sits on the credit side, as in the monthly report.
+                inc = inc - Common.getAccountBalance(dr(0), fromdt, todt)
             ElseIf dr(1) = 5 Then
                 exp = exp + Common.getLoanExpenseBalance(dr(0), fromdt, todt)
             ElseIf Common.hasSubAcc(dr(0)) = True Then
