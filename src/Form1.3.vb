@@ -54,41 +54,23 @@ Partial Public Class Form1
             cmd.Parameters.AddWithValue("@pid", gid)
             cmd.Parameters.AddWithValue("@name", Trim(txtAddAc.Text))
             cmd.ExecuteNonQuery()
+            cn.Close()
             obal = 0
             If Trim(txtObal.Text) <> "" Then obal = txtObal.Text
             If obal <> 0 Then
                 'a loan gives its balance to the received in account, the others hold it
                 Dim tid As Integer = Common.getMaxTrans()
                 If gid = 5 Then
-                    addObal(tid, cmbRecAc.SelectedValue, obal, Nothing)
-                    addObal(tid, acid, Nothing, obal)
+                    addLedger(tid, cmbRecAc.SelectedValue, "Ledger_Debit", obal, Today, "Opening Balance", 4)
+                    addLedger(tid, acid, "Ledger_Credit", obal, Today, "Opening Balance", 4)
                 Else
-                    addObal(tid, acid, obal, Nothing)
+                    addLedger(tid, acid, "Ledger_Debit", obal, Today, "Opening Balance", 4)
                 End If
             End If
-            cn.Close()
             MessageBox.Show("Account created.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             mnuAccount_Click(sender, e)
         End If
         GC.Collect()
-    End Sub
-
-    Private Sub addObal(ByVal tid As Integer, ByVal acid As Integer, ByVal deb As Object, ByVal cre As Object)
-        'one 'Opening Balance' ledger row and its transaction row, on the open connection
-        Dim lid As Integer = Common.getMaxLedgerID()
-        Dim sql As String = "INSERT INTO Ledger (Ledger_ID, Ledger_Account_ID, Ledger_Date, Ledger_Debit, Ledger_Credit, Ledger_Memo) values (@id, @accid, @dt, @deb, @cre, 'Opening Balance')"
-        cmd = New SqlCeCommand(sql, cn)
-        cmd.Parameters.AddWithValue("@id", lid)
-        cmd.Parameters.AddWithValue("@accid", acid)
-        cmd.Parameters.AddWithValue("@dt", Today)
-        cmd.Parameters.AddWithValue("@deb", deb)
-        cmd.Parameters.AddWithValue("@cre", cre)
-        cmd.ExecuteNonQuery()
-        sql = "INSERT INTO Transactions (Trans_ID, Trans_Ledger_ID, Trans_Type) values (@tid, @lid, 4)"
-        cmd = New SqlCeCommand(sql, cn)
-        cmd.Parameters.AddWithValue("@tid", tid)
-        cmd.Parameters.AddWithValue("@lid", lid)
-        cmd.ExecuteNonQuery()
     End Sub
 
     Private Function accExists(ByVal acname As String, ByVal acid As Integer) As Boolean
