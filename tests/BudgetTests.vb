@@ -78,7 +78,7 @@ Public Class BudgetTests
         Using f = Harness.NewForm()
             Dim boxes = Harness.Boxes(Sub()
                                           f.mnuBudgetView.PerformClick()
-                                          GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.pctbudget, {EventArgs.Empty})
+                                          Harness.Tap(f.pctbudget)
                                       End Sub)
             Assert.Equal({"Please register to use this feature.", "Please register to use this feature."}, boxes.Select(Function(b) b(1)))
             Assert.Equal("Unregistered", boxes(0)(0))

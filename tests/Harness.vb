@@ -105,6 +105,11 @@ Public Class Harness
         End Try
     End Function
 
+    ''' <summary>Taps a control as a user does, through its Click handlers (a PictureBox has no PerformClick).</summary>
+    Public Shared Sub Tap(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Public Shared Function Field(ByVal f As moneyControl.Form1, ByVal name As String) As Object
         Return GetType(moneyControl.Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function

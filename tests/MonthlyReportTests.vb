@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 Public Class MonthlyReportTests
 
@@ -59,7 +58,7 @@ Public Class MonthlyReportTests
         Using f = Harness.NewForm()
             Harness.Sql("update Setting set Currency = '$'")
             Harness.Sql("insert into Account values (9, 4, 'Salary'), (10, 3, 'Rent')")
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.pctreport, {EventArgs.Empty})
+            Harness.Tap(f.pctreport)
             Assert.True(f.pnlMonth.Visible)
             Dim html = Report(f, "MAR")
             Assert.Contains(Row("Salary", 0, 0, 0), html)

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 Public Class ReportTests
 
@@ -212,7 +211,7 @@ Public Class ReportTests
     <Fact>
     Public Sub YearSummaryFromTheMainScreenIcon()
         Using f = Books()
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.pctsummary, {EventArgs.Empty})
+            Harness.Tap(f.pctsummary)
             Assert.True(f.pnlYrGraph.Visible)
             Assert.False(f.TabControl3.Visible)
             f.btnGrpYr.PerformClick()

@@ -1,13 +1,7 @@
 Imports System.IO
-Imports System.Reflection
 Imports Mono.Data.Sqlite
 
 Public Class SettingsTests
-
-    ''' <summary>Clicks a main-screen icon (a PictureBox has no PerformClick).</summary>
-    Private Shared Sub Tap(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     ''' <summary>Counts the rows of a table in another database file (a backup).</summary>
     Private Shared Function Count(ByVal file As String, ByVal table As String) As Long
@@ -108,13 +102,13 @@ Public Class SettingsTests
     <Fact>
     Public Sub MainScreenIconsAndHelp()
         Using f = Harness.NewForm()
-            Tap(f.pctcalc)
+            Harness.Tap(f.pctcalc)
             Assert.True(f.pnlCalcTip.Visible)
-            Assert.Equal({"Unregistered", "Please register to use this feature."}, Harness.Boxes(Sub() Tap(f.pctbackup)).Single())
+            Assert.Equal({"Unregistered", "Please register to use this feature."}, Harness.Boxes(Sub() Harness.Tap(f.pctbackup)).Single())
             Assert.False(f.pnlBackup.Visible)
-            Tap(f.pctcurrency)
+            Harness.Tap(f.pctcurrency)
             Assert.True(f.pnlCurrency.Visible)
-            Assert.Equal({"Help", "Help could not be opened."}, Harness.Boxes(Sub() Tap(f.pcthelp)).Single())
+            Assert.Equal({"Help", "Help could not be opened."}, Harness.Boxes(Sub() Harness.Tap(f.pcthelp)).Single())
             Assert.Equal({"Help", "Help could not be opened."}, Harness.Boxes(Sub() f.mnuHelp.PerformClick()).Single())
             Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(Harness.DbPath), "help.htm")))
         End Using
@@ -123,7 +117,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub CurrencyFromTheListOrTyped()
         Using f = Harness.NewForm()
-            Tap(f.pctcurrency)
+            Harness.Tap(f.pctcurrency)
             Assert.Equal("Please select an option to continue.", Harness.Boxes(Sub() f.bntCurrency.PerformClick()).Single()(1))
             f.rdCurrency1.Checked = True
             Assert.Equal("Select Currency.", Harness.Boxes(Sub() f.bntCurrency.PerformClick()).Single()(1))

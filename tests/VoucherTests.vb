@@ -1,11 +1,4 @@
-Imports System.Reflection
-
 Public Class VoucherTests
-
-    ''' <summary>Taps a control as a user does, through its Click handlers.</summary>
-    Private Shared Sub Tap(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Shared Function Names(ByVal cmb As ComboBox) As String()
         Return cmb.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Account_Name"))).ToArray()
@@ -67,7 +60,7 @@ Public Class VoucherTests
     Public Sub ReceiptAndPaymentWriteTheirVouchersAndTheReportsSeeThem()
         Using f = Harness.NewForm()
             Harness.Sql("insert into Account values (9, 1, 'Wallet'), (10, 4, 'Salary'), (11, 3, 'Food'), (12, 11, 'Lunch'), (13, 3, 'Rent'), (14, 5, 'Car Loan')")
-            Tap(f.pctincome)
+            Harness.Tap(f.pctincome)
             Assert.True(f.pnlRPVoucher.Visible)
             Assert.Equal("Receipt Voucher Form", f.lblVheading.Text)
             Assert.Equal({"--Select--", "Car Loan", "Salary"}, Names(f.CMBRPFA))
@@ -87,7 +80,7 @@ Public Class VoucherTests
             Assert.Equal(-1000D, moneyControl.Common.getGroupBalance(4, "1-Mar-2024", "15-Mar-2024"))
             Assert.Equal("", f.txtRPAmt.Text)
 
-            Tap(f.pctexpense)
+            Harness.Tap(f.pctexpense)
             Assert.Equal("Payment Voucher Form", f.lblVheading.Text)
             Assert.Equal({"--Select--", "Wallet"}, Names(f.CMBRPFA))
             Assert.Equal({"--Select--", "Car Loan", "Food-Lunch", "Rent"}, Names(f.CMBRPTA))
@@ -110,7 +103,7 @@ Public Class VoucherTests
     Public Sub CalculatorPutsItsResultInTheAmountAndRefusesDivisionByZero()
         Using f = Harness.NewForm()
             f.mnuRecipt.PerformClick()
-            Tap(f.txtRPAmt)
+            Harness.Tap(f.txtRPAmt)
             Assert.True(f.pnlInput.Visible)
             f.btn1.PerformClick()
             f.btn2.PerformClick()
@@ -120,7 +113,7 @@ Public Class VoucherTests
             f.btnOK.PerformClick()
             Assert.Equal("42", f.txtRPAmt.Text)
             Assert.False(f.pnlInput.Visible)
-            Tap(f.txtRPAmt)
+            Harness.Tap(f.txtRPAmt)
             f.btnDivide.PerformClick()
             f.btn0.PerformClick()
             Dim boxes = Harness.Boxes(Sub() f.btnEqual.PerformClick())
