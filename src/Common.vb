@@ -449,6 +449,8 @@ Public Class Common
 
     Public Shared Function getExpAccId()
         Dim accid As String
+        ' A connection of its own: getGroupBalance calls this with its connection in cnn open.
+        Dim cnn As SqlCeConnection
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
@@ -465,11 +467,15 @@ Public Class Common
         Finally
             drf.Close()
             cmd.Dispose()
+            cnn.Close()
+            cnn.Dispose()
         End Try
     End Function
 
     Public Shared Function getGroupID(ByVal ac)
         Dim pid
+        ' A connection of its own, as in getExpAccId, for getLoanExpenseBalance.
+        Dim cnn As SqlCeConnection
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
@@ -486,6 +492,8 @@ Public Class Common
         Finally
             drf.Close()
             cmd.Dispose()
+            cnn.Close()
+            cnn.Dispose()
         End Try
         Return pid
     End Function
@@ -716,7 +724,7 @@ Public Class Common
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            drf.Close()
+            If Not drf Is Nothing Then drf.Close()
             cmd.Dispose()
             cnn.Close()
             cnn.Dispose()
@@ -732,10 +740,10 @@ Public Class Common
         cmd.Parameters.AddWithValue("@cur", If(cur, ""))
         Try
             cmd.ExecuteNonQuery()
+            MessageBox.Show(cur & " set as default currency.", "Done", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            MessageBox.Show(cur & " set as default currency.", "Done", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             cmd.Dispose()
             cnn.Close()
             cnn.Dispose()

@@ -42,11 +42,12 @@ Public Class CommonGraphs
             graph.DrawString(xAxis(j), font, brush, k, p + 5)
             graph.DrawLine(pen, CInt(k), CInt(p + 2), CInt(k), CInt(p - 2))
         Next j
-        ' Only the first three amounts decide between the single-axis and split-axis layouts, so
-        ' yAxis needs at least three entries.
-        If yAxis(0) < 0 Or yAxis(1) < 0 Or yAxis(2) < 0 Then
-            isNeg = True
-        End If
+        ' Any negative amount chooses the split-axis layout.
+        For Each j In yAxis
+            If j < 0 Then
+                isNeg = True
+            End If
+        Next
         If isNeg = False Then
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, val)
             ' Finds the greatest integer in the array yAxis()
@@ -59,7 +60,7 @@ Public Class CommonGraphs
             Dim topP As Integer = maxpoint(tallest) 'Finds the largest scale on Y-Axis
             ' For example, tallest 1234 gives topP 2000, so the five labels read 0, 500, 1000,
             ' 1500 and 2000, spaced fillA pixels apart.
-            Dim yS As Integer = Math.Round(topP / 4) 'Y-Axis increment unit
+            Dim yS As Double = topP / 4 'Y-Axis increment unit
             Dim fillA As Integer = Math.Round(val / 4) 'Height unit of Y-Axis
             For j = 0 To 4
                 k = fillP
@@ -97,7 +98,7 @@ Public Class CommonGraphs
                 End If
             Next
             Dim topP As Integer = maxpoint(tallest) 'Finds the largest scale on Y-Axis
-            Dim yS As Integer = Math.Round(topP / 2) 'Y-Axis increment unit
+            Dim yS As Double = topP / 2 'Y-Axis increment unit
             ' Each half of the split frame gets two label steps, so the upper half shows 0, topP /
             ' 2 and topP.
             Dim fillA As Integer = Math.Round(val / 2 / 2) 'Height unit of Y-Axis
@@ -122,7 +123,7 @@ Public Class CommonGraphs
             ' maxpoint drops the sign, so topN is the positive size of the lower scale. The minus
             ' signs are added as text below.
             Dim topN As Integer = maxpoint(negNum) 'Finds the largest scale on Y-Axis(NEG)
-            Dim yN As Integer = Math.Round(topN / 2) 'Y-Axis increment unit(NEG)
+            Dim yN As Double = topN / 2 'Y-Axis increment unit(NEG)
             Dim fillN As Integer = Math.Round(val / 2 / 2) 'Height unit of Y-Axis(NEG)
             For j = 0 To 2
                 k = fillP
@@ -150,12 +151,12 @@ Public Class CommonGraphs
                     graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, CInt((86 - (yAxis(j) * unitP))), 35, CInt((yAxis(j) * unitP)))
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font2, brush, (j * 60) + 60, (86 - (yAxis(j) * unitP)))
                 Else
-                    ' Zero values also land here, giving a bar of zero height. topN is positive,
-                    ' so for a negative amount yAxis(j) * unitN is negative.
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, CInt((85 - (yAxis(j) * unitN))), 35, CInt((yAxis(j) * unitN)))
+                    ' Zero values also land here, giving a bar of zero height. Negative bars grow
+                    ' down from 85, with topN mapped onto val / 2 pixels.
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 60) + 60, 85, 35, CInt((-yAxis(j) * unitN)))
                     If Not (yAxis(j) = 0) Then
-                        ' The amount label is drawn 10 pixels above the bar's y position (75
-                        ' against 85).
+                        ' The amount label is drawn 10 pixels above the bar's foot (75 against
+                        ' 85).
                         graph.DrawString(Common.getCurrency & " " & yAxis(j), font2, brush, (j * 60) + 60, (75 - (yAxis(j) * unitN)))
                     End If
                 End If
@@ -212,11 +213,12 @@ Public Class CommonGraphs
             p = val
             graph.DrawString(xAxis2(j), font2, brush, k, p + 15)
         Next
-        ' This is the same test as DrawBarChart but over six amounts, so yAxis needs at least six
-        ' entries.
-        If yAxis(0) < 0 Or yAxis(1) < 0 Or yAxis(2) < 0 Or yAxis(3) < 0 Or yAxis(4) < 0 Or yAxis(5) < 0 Then
-            isNeg = True
-        End If
+        ' This is the same test as DrawBarChart.
+        For Each j In yAxis
+            If j < 0 Then
+                isNeg = True
+            End If
+        Next
         If isNeg = False Then
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, val)
             ' Finds the greatest integer in the array yAxis()
@@ -227,7 +229,7 @@ Public Class CommonGraphs
                 End If
             Next
             Dim topP As Integer = maxpoint(tallest) 'Finds the largest scale on Y-Axis
-            Dim yS As Integer = Math.Round(topP / 4) 'Y-Axis increment unit
+            Dim yS As Double = topP / 4 'Y-Axis increment unit
             Dim fillA As Integer = Math.Round(val / 4) 'Height unit of Y-Axis
             For j = 0 To 4
                 k = fillP
@@ -258,7 +260,7 @@ Public Class CommonGraphs
                 End If
             Next
             Dim topP As Integer = maxpoint(tallest) 'Finds the largest scale on Y-Axis
-            Dim yS As Integer = Math.Round(topP / 2) 'Y-Axis increment unit
+            Dim yS As Double = topP / 2 'Y-Axis increment unit
             Dim fillA As Integer = Math.Round(val / 2 / 2) 'Height unit of Y-Axis
             For j = 0 To 2
                 k = fillP
@@ -279,7 +281,7 @@ Public Class CommonGraphs
                 End If
             Next
             Dim topN As Integer = maxpoint(negNum) 'Finds the largest scale on Y-Axis(NEG)
-            Dim yN As Integer = Math.Round(topN / 2) 'Y-Axis increment unit(NEG)
+            Dim yN As Double = topN / 2 'Y-Axis increment unit(NEG)
             Dim fillN As Integer = Math.Round(val / 2 / 2) 'Height unit of Y-Axis(NEG)
             For j = 0 To 2
                 k = fillP
@@ -303,7 +305,7 @@ Public Class CommonGraphs
                     graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, CInt((86 - (yAxis(j) * unitP))), 25, CInt((yAxis(j) * unitP)))
                     graph.DrawString(Common.getCurrency & " " & yAxis(j), font3, brush, (j * 30) + fillP + 5, (86 - (yAxis(j) * unitP)))
                 Else
-                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, CInt((85 - (yAxis(j) * unitN))), 25, CInt((yAxis(j) * unitN)))
+                    graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(j))), (j * 30) + fillP + 5, 85, 25, CInt((-yAxis(j) * unitN)))
                     If Not (yAxis(j) = 0) Then
                         graph.DrawString(Common.getCurrency & " " & yAxis(j), font3, brush, (j * 30) + fillP + 5, (75 - (yAxis(j) * unitN)))
                     End If
@@ -570,7 +572,7 @@ Public Class CommonGraphs
             Next j
 
             Dim negTallest As Integer = maxpoint(tallestNegBar(income, expense, saving)) 'Finds the largest scale on Y-Axis(NEG)
-            Dim yN As Integer = negTallest / 2 'Y-Axis increment unit(NEG)
+            Dim yN As Double = negTallest / 2 'Y-Axis increment unit(NEG)
             Dim fillN As Integer = height / 2 / 2 'Height unit of Y-Axis(NEG)
             For j = 0 To 2
                 Dim xPos2 As Double = fillP

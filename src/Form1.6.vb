@@ -14,8 +14,6 @@ Partial Public Class Form1
             End If
         Next
         If ac_chk > 0 Then
-            cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
-            cn.Open()
             Select Case cmbABgMn.SelectedItem
                 Case Is = "JAN" : mth = "01"
                 Case Is = "FEB" : mth = "02"
@@ -46,6 +44,8 @@ Partial Public Class Form1
                 chk = 1
             End If
             If chk = 1 Then
+                cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
+                cn.Open()
                 ' Re-creating a month replaces it entirely. Every row for that month-year is
                 ' removed, including accounts that are not checked now. The key is the month
                 ' abbreviation, a hyphen and the year, and the insert, update and view queries
@@ -77,6 +77,7 @@ Partial Public Class Form1
                         End Try
                     End If
                 Next
+                cn.Close()
                 MessageBox.Show("Budget created.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 fillMonthCombo(cmbViewBgMn)
                 cmbViewBgMn.SelectedItem = cmbABgMn.SelectedItem
@@ -144,13 +145,14 @@ Partial Public Class Form1
                     cmd.Parameters.AddWithValue("@id", bgid)
                     Try
                         cmd.ExecuteNonQuery()
+                        MessageBox.Show("Budget updated.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
                     Finally
                         bgid = 0
                         txtBgAmt.Text = ""
-                        MessageBox.Show("Budget updated.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     End Try
+                    cn.Close()
                     showBudget()
                     ShowPanel(pnlViewBudget)
                 Else
@@ -162,6 +164,7 @@ Partial Public Class Form1
                     cmd.Parameters.AddWithValue("@mnthyr", cmbBgMth.SelectedItem & "-" & cmbBgYr.SelectedItem)
                     dr = cmd.ExecuteReader(CommandBehavior.Default)
                     If dr.Read() Then
+                        dr.Close()
                         MessageBox.Show("Budget of this A/c for selected month & year already exists.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                         Me.txtBgAmt.Text = ""
                         Me.cmbBgAcc.SelectedIndex = 0
@@ -178,12 +181,13 @@ Partial Public Class Form1
                         cmd.Parameters.AddWithValue("@amt", Me.txtBgAmt.Text)
                         Try
                             cmd.ExecuteNonQuery()
+                            MessageBox.Show("Budget added for this account.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
                         Finally
                         End Try
-                        MessageBox.Show("Budget added for this account.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     End If
+                    cn.Close()
                     Me.txtBgAmt.Text = ""
                     Me.cmbBgAcc.SelectedIndex = 0
                     ' addbg is set only when the panel was opened from the view's context menu. In
@@ -338,6 +342,7 @@ Partial Public Class Form1
                 fillYearCombo(cmbBgYr, tempdate(1))
             Loop
             dr.Close()
+            cn.Close()
             Dim mth As Integer
             ' If no row was read, tempdate is still Nothing. The exception this raises is caught
             ' below.

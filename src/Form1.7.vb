@@ -147,6 +147,7 @@ Partial Public Class Form1
                 txtBgAmt.Text = dr.Item(3)
             End While
             dr.Close()
+            cn.Close()
 
             'only allow to update budget greater than current month
             mth = datasearch(0)
@@ -238,6 +239,7 @@ Partial Public Class Form1
             cn.Close()
 
         Catch ex As Exception
+            cn.Close()
             MessageBox.Show("No record selected.", "Notification", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
         End Try
     End Sub

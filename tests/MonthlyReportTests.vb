@@ -74,4 +74,16 @@ Public Class MonthlyReportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BarChartsDrawANegativeAmountBelowTheZeroLineWhereverItStands()
+        Dim magenta As String = CStr(Drawing.Color.Magenta.ToArgb())
+        Dim pb As New PictureBox With {.Width = 320, .Height = 199}
+        moneyControl.CommonGraphs.DrawBarChart(pb, {"a", "b", "c", "d"}, {100, 200, 300, -150}, {magenta, magenta, magenta, magenta})
+        ' The fourth bar, x 240 to 275, reaches from the zero line at 85 down to 149.
+        Assert.Equal(Drawing.Color.Magenta.ToArgb(), CType(pb.Image, Drawing.Bitmap).GetPixel(257, 120).ToArgb())
+        moneyControl.CommonGraphs.DrawBudgetBarChart(pb, {"a", "b", "c", "d", "e", "f"}, {"", "", "", "", "", ""}, {100, 200, 300, 400, 500, 600, -150}, Enumerable.Repeat(magenta, 7).ToArray())
+        ' The seventh, x 235 to 260.
+        Assert.Equal(Drawing.Color.Magenta.ToArgb(), CType(pb.Image, Drawing.Bitmap).GetPixel(247, 120).ToArgb())
+    End Sub
+
 End Class
