@@ -230,6 +230,8 @@ Partial Public Class Form1
                     ' that as "No record selected."
                     cmd.Parameters.AddWithValue("@id", CInt(lstBg.FocusedItem.SubItems(0).Text))
                     cmd.ExecuteNonQuery()
+                    ' Closed here, as showBudget below puts its own connection in cn.
+                    cn.Close()
                     MessageBox.Show("Record deleted.", "Success", MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     showBudget()
