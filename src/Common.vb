@@ -14,7 +14,7 @@ Public Class Common
     Private Shared dt As DataTable
 
     Public Shared Function ApplicationLocation() As String
-        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase.ToString)
+        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
     End Function
 
     Public Shared Function sqlsafe(ByVal StringS)
@@ -61,11 +61,11 @@ Public Class Common
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
-            Dim sqluy As String = "SELECT * from Budget where Budget_Account_ID =@acid and Budget_MnthYr=@mnthyr"
-            Dim cmd As New SqlCeCommand(sqluy, cnn)
+            Dim sql As String = "SELECT * from Budget where Budget_Account_ID =@acid and Budget_MnthYr=@mnthyr"
+            Dim cmd As New SqlCeCommand(sql, cnn)
             cmd.CommandType = CommandType.Text
             cmd.Parameters.AddWithValue("@acid", acid)
-            cmd.Parameters.AddWithValue("@mnthyr", CStr(mn & "-" & yr))
+            cmd.Parameters.AddWithValue("@mnthyr", mn & "-" & yr)
             drf = cmd.ExecuteReader(CommandBehavior.Default)
             While drf.Read()
                 amt = drf("Budget_Amount")
@@ -178,7 +178,6 @@ Public Class Common
             End While
             drf1.Close()
             cmd.Dispose()
-            str = ""
             If fromdt <> "" And todt <> "" Then
                 str = "SELECT * FROM Ledger where Ledger_Account_ID in(" & acid & ") and (Ledger_Date between @fromdt and @todt)"
             Else
@@ -401,7 +400,7 @@ Public Class Common
     End Function
 
     Public Shared Function getAccountName(ByVal ac)
-        Dim nxt, acname As String
+        Dim acname As String
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
@@ -415,7 +414,6 @@ Public Class Common
             End While
             cmd.Dispose()
             drf.Close()
-            query = ""
             query = "SELECT Account_Parent_ID from Account where Account_ID=@ac"
             cmd = New SqlCeCommand(query, cnn)
             cmd.CommandType = CommandType.Text
@@ -423,15 +421,13 @@ Public Class Common
             drf = cmd.ExecuteReader(CommandBehavior.Default)
             While drf.Read()
                 If drf(0) > 8 Then
-                    query = ""
                     query = "SELECT Account_Name from Account where Account_ID=@pid"
                     cmd = New SqlCeCommand(query, cnn)
                     cmd.CommandType = CommandType.Text
                     cmd.Parameters.AddWithValue("@pid", drf(0))
                     drf1 = cmd.ExecuteReader(CommandBehavior.Default)
                     While drf1.Read()
-                        nxt = acname
-                        acname = drf1("Account_Name") & "-" & nxt
+                        acname = drf1("Account_Name") & "-" & acname
                     End While
                     drf1.Close()
                 End If
@@ -690,12 +686,12 @@ Public Class Common
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
-            Dim pass As String
+            Dim enable As String
             Dim query As String = "SELECT Login_Enable FROM Login"
             cmd = New SqlCeCommand(query, cnn)
             cmd.CommandType = CommandType.Text
-            pass = Convert.ToString(cmd.ExecuteScalar)
-            If pass = "N" Then
+            enable = Convert.ToString(cmd.ExecuteScalar)
+            If enable = "N" Then
                 Return False
             Else
                 Return True
@@ -1328,7 +1324,6 @@ Public Class Common
 
     Public Shared Function countExpenseSubAccount(ByVal expid As Integer) As Integer
         Dim qs As String
-        Dim ua As Integer
         Try
             cnn = New SqlCeConnection("Data Source= " & ApplicationLocation() & connStr)
             cnn.Open()
@@ -1377,9 +1372,7 @@ Public Class Common
             Case 12
                 mth = "Dec"
         End Select
-        Dim ua As Integer
-        Dim dts As String = day & "-" & mth & "-" & year
-        Return dts
+        Return day & "-" & mth & "-" & year
     End Function
 
 End Class

@@ -3,18 +3,14 @@ Partial Public Class Form1
 
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
 #Region " Account "
 
     Private obtid As Integer
 
     Private Sub mnuAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccount.Click
         'the groups are the accounts under parent 0
-        fillSubAccCombo(cmbAddAc, "0")
-        fillSubAccCombo(cmbRecAc, "1,2")
+        fillAccCombo(cmbAddAc, "0")
+        fillAccCombo(cmbRecAc, "1,2")
         txtAddAc.Text = ""
         txtObal.Text = ""
         ShowPanel(pnlAddAccount)
@@ -109,7 +105,7 @@ Partial Public Class Form1
 
     Private Sub mnuModAc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuModAc.Click
         'the user's accounts: not the groups, not the sub accounts
-        fillSubAccCombo(cmbModAc, "1,2,3,4,5,6,7,8")
+        fillAccCombo(cmbModAc, "1,2,3,4,5,6,7,8")
         pnlEditAc.Visible = False
         bntDelete.Visible = False
         ShowPanel(pnlModAc)
@@ -198,7 +194,7 @@ Partial Public Class Form1
 #Region " Sub Account "
 
     Private Sub mnuSubAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSubAccount.Click
-        fillSubAccCombo(CmbSelSubAcc, "3")
+        fillAccCombo(CmbSelSubAcc, "3")
         txtSubAcc.Text = ""
         showSubAcc()
         ShowPanel(pnlSubAccount)

@@ -15,18 +15,18 @@ Partial Public Class Form1
         Next
         If ac_chk > 0 Then
             Select Case cmbABgMn.SelectedItem
-                Case Is = "JAN" : mth = "01"
-                Case Is = "FEB" : mth = "02"
-                Case Is = "MAR" : mth = "03"
-                Case Is = "APR" : mth = "04"
-                Case Is = "MAY" : mth = "05"
-                Case Is = "JUN" : mth = "06"
-                Case Is = "JUL" : mth = "07"
-                Case Is = "AUG" : mth = "08"
-                Case Is = "SEP" : mth = "09"
-                Case Is = "OCT" : mth = "10"
-                Case Is = "NOV" : mth = "11"
-                Case Is = "DEC" : mth = "12"
+                Case Is = "JAN" : mth = 1
+                Case Is = "FEB" : mth = 2
+                Case Is = "MAR" : mth = 3
+                Case Is = "APR" : mth = 4
+                Case Is = "MAY" : mth = 5
+                Case Is = "JUN" : mth = 6
+                Case Is = "JUL" : mth = 7
+                Case Is = "AUG" : mth = 8
+                Case Is = "SEP" : mth = 9
+                Case Is = "OCT" : mth = 10
+                Case Is = "NOV" : mth = 11
+                Case Is = "DEC" : mth = 12
                 Case Else
             End Select
             ' Builds the first day of the chosen month. The month combo must hold one of the
@@ -306,8 +306,6 @@ Partial Public Class Form1
         dr.Close()
         lblBExp.Text = Common.getCurrency() & " " & budget_exp
 
-        ' For example, income 5000 and expenses 3200 give savings of 1800. The result is negative
-        ' when expenses exceed income.
         budget_sav = budget_inc - budget_exp
         lblBSav.Text = Common.getCurrency() & " " & budget_sav
 
@@ -319,17 +317,17 @@ Partial Public Class Form1
     Private Sub mnuContextBgAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContextBgAdd.Click
         'open the add budget panel for the selected month & year
         Try
-            Dim chk, ac_id As Integer
+            Dim chk, budget_id As Integer
             chk = 0
             ' With no focused row this throws, and the catch below reports "No record selected."
-            ac_id = lstBg.FocusedItem.SubItems(0).Text
+            budget_id = lstBg.FocusedItem.SubItems(0).Text
             ' Only accounts under parents 3, 4 and 5 can be budgeted.
-            fillSubAccCombo(cmbBgAcc, "3,4,5")
+            fillAccCombo(cmbBgAcc, "3,4,5")
             fillMonthCombo(cmbBgMth)
             cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
             cn.Open()
-            ' ac_id is an Integer, so only digits reach the SQL text.
-            Dim sql As String = "SELECT * FROM Budget where Budget_ID =" & ac_id
+            ' budget_id is an Integer, so only digits reach the SQL text.
+            Dim sql As String = "SELECT * FROM Budget where Budget_ID =" & budget_id
             cmd = New SqlCeCommand(sql, cn)
             cmd.CommandType = CommandType.Text
             dr = cmd.ExecuteReader(CommandBehavior.Default)

@@ -13,7 +13,7 @@ Partial Public Class Form1
         bgid = 0
         addbg = False
         txtBgAmt.Text = ""
-        fillSubAccCombo(cmbBgAcc, "3,4,5")
+        fillAccCombo(cmbBgAcc, "3,4,5")
         fillMonthCombo(cmbBgMth)
         fillYearCombo(cmbBgYr, 0)
         ShowPanel(pnlNewBudget)
@@ -115,8 +115,8 @@ Partial Public Class Form1
 
     Private Sub mnuContextBgUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextBgUpdate.Click
         Try
-            Dim costr, mth As String
-            Dim datasearch() As String
+            Dim sql As String
+            Dim tempdate() As String
             Dim monthnumber, continueUpdate, id As Integer
             Dim dtselected As DateTime
             Dim dtcurrent As DateTime
@@ -128,32 +128,30 @@ Partial Public Class Form1
             id = lstBg.FocusedItem.SubItems(0).Text
             ' The combos are filled before the record is read, so the SelectedValue and
             ' SelectedItem set inside the loop have entries to match.
-            fillSubAccCombo(cmbBgAcc, "3,4,5")
+            fillAccCombo(cmbBgAcc, "3,4,5")
             fillMonthCombo(cmbBgMth)
 
             cn = New SqlCeConnection("Data Source= " & ApplicationLocation() & conStr)
             cn.Open()
-            costr = "SELECT * FROM Budget where Budget_ID =" & id
-            cmd = New SqlCeCommand(costr, cn)
+            sql = "SELECT * FROM Budget where Budget_ID =" & id
+            cmd = New SqlCeCommand(sql, cn)
             cmd.CommandType = CommandType.Text
             dr = cmd.ExecuteReader(CommandBehavior.Default)
             While dr.Read
                 cmbBgAcc.SelectedValue = dr.Item(1)
                 ' Column 2 holds the budget period as a three-letter month, a dash and the year.
                 ' Part 0 is the month and part 1 is the year.
-                datasearch = Split((dr.Item(2)), "-")
-                cmbBgMth.SelectedItem = datasearch(0)
-                fillYearCombo(cmbBgYr, datasearch(1))
+                tempdate = Split((dr.Item(2)), "-")
+                cmbBgMth.SelectedItem = tempdate(0)
+                fillYearCombo(cmbBgYr, tempdate(1))
                 txtBgAmt.Text = dr.Item(3)
             End While
             dr.Close()
             cn.Close()
 
-            'only allow to update budget greater than current month
-            mth = datasearch(0)
             ' Maps the month text to 1-12. An unmatched text leaves monthnumber at 0, so the
             ' DateTime constructor throws and the Catch shows its message.
-            Select Case mth
+            Select Case tempdate(0)
                 Case "JAN"
                     monthnumber = 1
                 Case "FEB"
@@ -183,7 +181,7 @@ Partial Public Class Form1
             ' The first day of the budget month is compared with today, so the current month
             ' counts as current or previous and needs confirmation. Only later months open without
             ' a prompt.
-            dtselected = New DateTime(datasearch(1), monthnumber, 1)
+            dtselected = New DateTime(tempdate(1), monthnumber, 1)
             dtcurrent = Today
             If dtselected <= dtcurrent Then
                 ' No is the default button, so an update of a current or past budget goes ahead
@@ -306,7 +304,7 @@ Partial Public Class Form1
         ShowPanel(pnlMainScr)
     End Sub
 
-    Private Sub lnkAbount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         ShowPanel(pnlAbout)
     End Sub
 
@@ -319,8 +317,7 @@ Partial Public Class Form1
             MessageBox.Show("Please select an option to continue.", "Mandatory Field", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
         ElseIf rdCurrency1.Checked = True Then
-            ' SelectedItem is compared late-bound, so no selection (Nothing) equals "" and leads
-            ' to the prompt.
+            ' No selection leads to the prompt.
             If cmbCurrency.SelectedItem <> "" Then
                 setCurrency(cmbCurrency.SelectedItem)
             Else
@@ -729,7 +726,7 @@ Partial Public Class Form1
 #Region " Help "
 
     Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click, pcthelp.Click
-        ' The page opens in the device's browser, as the shell would open it.
+        ' The page opens in the device's Internet Explorer.
         Try
             Common.CreateProcess("\Windows\iexplore.exe", Common.ApplicationLocation() & "\help.htm", IntPtr.Zero, IntPtr.Zero, 0, 0, IntPtr.Zero, IntPtr.Zero, Nothing, New ProcessInfo())
         Catch ex As Exception

@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     Private Sub mnuReportAcc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReportAcc.Click
         blnacc = True
-        fillSubAccCombo(cmbAcc, "1,2,3,4,5,6,7,8")
+        fillAccCombo(cmbAcc, "1,2,3,4,5,6,7,8")
         lstAcc.Clear()
         lblAccTot.Visible = False
         lblAc.Text = ""
@@ -95,7 +95,7 @@ Partial Public Class Form1
 
     Private Sub mnuReportGrp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReportGrp.Click
         blnacc = False
-        fillSubAccCombo(cmbGrp, "0")
+        fillAccCombo(cmbGrp, "0")
         lstGrp.Clear()
         lblGrpTot.Visible = False
         lblgt.Text = ""
@@ -178,7 +178,7 @@ Partial Public Class Form1
 
     Private Sub mnuContextUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuContextUpdate.Click
         Try
-            Dim lid, ttype, dlid, clid, deb, cre As Integer
+            Dim lid, ttype, dlid, clid, debac, creac As Integer
             Dim amt, memo As String
             Dim vdate As Date
             If blnacc = True Then
@@ -197,10 +197,10 @@ Partial Public Class Form1
                 ' The debit row is the account the money went to, the credit row the one it came from.
                 If IsDBNull(dr(4)) Then
                     clid = dr(1)
-                    cre = dr(2)
+                    creac = dr(2)
                 Else
                     dlid = dr(1)
-                    deb = dr(2)
+                    debac = dr(2)
                     amt = dr(4).ToString
                 End If
                 vdate = dr(3)
@@ -211,8 +211,8 @@ Partial Public Class Form1
             Select Case ttype
                 Case 1
                     mnuContra_Click(sender, e)
-                    cmbCFA.SelectedValue = cre
-                    cmbCTA.SelectedValue = deb
+                    cmbCFA.SelectedValue = creac
+                    cmbCTA.SelectedValue = debac
                     txtCAmt.Text = amt
                     CDtPicker.Value = vdate
                 Case 2, 3
@@ -221,8 +221,8 @@ Partial Public Class Form1
                     Else
                         mnuPayment_Click(sender, e)
                     End If
-                    CMBRPFA.SelectedValue = cre
-                    CMBRPTA.SelectedValue = deb
+                    CMBRPFA.SelectedValue = creac
+                    CMBRPTA.SelectedValue = debac
                     txtRPAmt.Text = amt
                     RPDtpicker.Value = vdate
                     txtMemo.Text = memo
@@ -279,8 +279,7 @@ Partial Public Class Form1
             Else
                 lid = lstGrp.FocusedItem.SubItems(0).Text
             End If
-            Dim msg As DialogResult = MessageBox.Show("Delete selected record. Are you sure?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            If msg = DialogResult.Yes Then
+            If MessageBox.Show("Delete selected record. Are you sure?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 cn = New SqlCeConnection("Data Source= " & Common.ApplicationLocation() & conStr)
                 cn.Open()
                 cmd = New SqlCeCommand("SELECT Trans_ID FROM Transactions where Trans_Ledger_ID=@lid", cn)
@@ -531,14 +530,10 @@ Partial Public Class Form1
         If frnum = 0 Then
             Return 0
         End If
-        ' The difference is rounded to a whole number before dividing, so any cents are dropped
-        ' here.
-        Dim dvc As Integer = tonum - frnum
-        ' Assigning to Integer rounds the result: going from 3 to 4 gives 1 / 3 * 100 = 33.33,
-        ' stored as 33.
-        Dim mP As Integer = (dvc / frnum) * 100
+        Dim diff As Integer = tonum - frnum
+        Dim pct As Integer = (diff / frnum) * 100
 
-        Return mP
+        Return pct
     End Function
 
 #Region " Monthly Report "

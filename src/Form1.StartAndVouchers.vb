@@ -65,7 +65,7 @@ Partial Public Class Form1
         cmb.SelectedItem = CStr(yr)
     End Sub
 
-    Private Sub fillSubAccCombo(ByVal cmb As ComboBox, ByVal parents As String)
+    Private Sub fillAccCombo(ByVal cmb As ComboBox, ByVal parents As String)
         'binds the accounts under the given parents, behind a first entry of value 0
         Dim ids() As String = Split(parents, ",")
         Dim sql As String = "SELECT Account_ID, Account_Name FROM Account where Account_Parent_ID in ("
@@ -98,8 +98,8 @@ Partial Public Class Form1
 
     Private Sub mnuContra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContra.Click
         ' Money moves between cash and bank accounts only.
-        fillSubAccCombo(cmbCFA, "1,2")
-        fillSubAccCombo(cmbCTA, "1,2")
+        fillAccCombo(cmbCFA, "1,2")
+        fillAccCombo(cmbCTA, "1,2")
         txtCAmt.Text = ""
         CDtPicker.Value = Today
         lid1 = 0
@@ -141,8 +141,8 @@ Partial Public Class Form1
         vtype = "R"
         lblVheading.Text = "Receipt Voucher Form"
         lblRPV.Text = "Specify Income Received"
-        fillSubAccCombo(CMBRPFA, "4,5,6,7,8")
-        fillSubAccCombo(CMBRPTA, "1,2")
+        fillAccCombo(CMBRPFA, "4,5,6,7,8")
+        fillAccCombo(CMBRPTA, "1,2")
         clearRPVoucher()
     End Sub
 
@@ -150,9 +150,9 @@ Partial Public Class Form1
         vtype = "P"
         lblVheading.Text = "Payment Voucher Form"
         lblRPV.Text = "Specify Expenses Paid"
-        fillSubAccCombo(CMBRPFA, "1,2")
+        fillAccCombo(CMBRPFA, "1,2")
         ' Paid to an expense account, one of its sub-accounts, or a loan (a repayment).
-        fillSubAccCombo(CMBRPTA, "3,5" & Common.getExpAccId())
+        fillAccCombo(CMBRPTA, "3,5" & Common.getExpAccId())
         ' dt is the table just bound to CMBRPTA: an expense account with sub-accounts gives way to them.
         For i As Integer = dt.Rows.Count - 1 To 1 Step -1
             If Common.hasSubAcc(dt.Rows(i)("Account_ID")) = True Then
