@@ -5,7 +5,7 @@ Imports Mono.Data.Sqlite
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The test harness of shared/NOTES.md: a fresh database beside moneyControl.exe, Form1 created
+''' The test harness: a fresh database beside moneyControl.exe, Form1 created
 ''' and shown as the program does, message boxes answered and recorded, private members reached
 ''' by name.
 ''' </summary>
@@ -66,7 +66,7 @@ Public Class Harness
         AddHandler timer.Tick,
             Sub()
                 For Each box As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                    Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim textField As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     If box.GetType().Name = "DialogForm" AndAlso box.Visible AndAlso closed.Add(box) Then
                         Dim buttons = AllControls(box).OfType(Of Button)()
                         If FileNames.Count = 0 Then
@@ -77,8 +77,8 @@ Public Class Harness
                             AllControls(box).OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ElementAt(1).Text = FileNames.Dequeue()
                             buttons.First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
                         End If
-                    ElseIf text IsNot Nothing AndAlso box.Visible AndAlso closed.Add(box) Then
-                        seen.Add({box.Text, CStr(text.GetValue(box))})
+                    ElseIf textField IsNot Nothing AndAlso box.Visible AndAlso closed.Add(box) Then
+                        seen.Add({box.Text, CStr(textField.GetValue(box))})
                         box.DialogResult = If(queue.Count > 0, queue.Dequeue(), DialogResult.OK)
                         box.Close()
                     End If

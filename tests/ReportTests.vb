@@ -5,7 +5,7 @@ Public Class ReportTests
     Private Shared ReadOnly ThisMonth As Date = New Date(Year(Today), Month(Today), 1)
     Private Shared ReadOnly LastMonth As Date = ThisMonth.AddMonths(-1)
 
-    ''' <summary>A voucher as NOTES.md has it: credit From, debit To, each row with its Transactions row.</summary>
+    ''' <summary>A voucher: credit From, debit To, each row with its Transactions row.</summary>
     Private Shared Sub Voucher(ByVal tid As Integer, ByVal type As Integer, ByVal fromAc As Integer, ByVal toAc As Integer, ByVal amt As Integer, ByVal dt As Date, ByVal memo As String)
         Harness.Sql("insert into Ledger values (@p0, @p1, @p2, NULL, @p3, @p4), (@p0 + 1, @p5, @p2, @p3, NULL, @p4)", tid * 2 - 1, fromAc, dt, amt, memo, toAc)
         Harness.Sql("insert into Transactions values (@p0, @p1, @p2), (@p0, @p1 + 1, @p2)", tid, tid * 2 - 1, type)

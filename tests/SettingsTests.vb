@@ -173,13 +173,12 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub BackupHoldsWritesOfConnectionsLeftOpen()
+    Public Sub BackupHoldsTheBudgetsJustAdded()
         Using f = Harness.NewForm()
             Harness.Sql("insert into Account values (9, 3, 'Food'), (10, 3, 'Rent')")
-            ' New Budget leaves its connection open, so its row is still in the -wal file: the
-            ' first one is lost to the form, the second is the form's cn.
+            ' Two budgets added through New Budget; the backup holds both.
             For Each acc As Integer In {9, 10}
-                Harness.Invoke(f, "fillSubAccCombo", f.cmbBgAcc, "3,4,5")
+                Harness.Invoke(f, "fillAccCombo", f.cmbBgAcc, "3,4,5")
                 Harness.Invoke(f, "fillMonthCombo", f.cmbBgMth)
                 Harness.Invoke(f, "fillYearCombo", f.cmbBgYr, 0)
                 f.cmbBgAcc.SelectedValue = acc

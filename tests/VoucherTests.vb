@@ -57,7 +57,7 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
-    Public Sub ReceiptAndPaymentWriteTheirVouchersAndTheReportsSeeThem()
+    Public Sub ReceiptAndPaymentWriteTheirVouchersAndTheBalancesShowThem()
         Using f = Harness.NewForm()
             Harness.Sql("insert into Account values (9, 1, 'Wallet'), (10, 4, 'Salary'), (11, 3, 'Food'), (12, 11, 'Lunch'), (13, 3, 'Rent'), (14, 5, 'Car Loan')")
             Harness.Tap(f.pctincome)
