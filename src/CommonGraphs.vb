@@ -17,13 +17,13 @@ Public Class CommonGraphs
         Dim width As Integer = pb.Width - 2
         Dim height As Integer = pb.Height - 2
         Dim graph As Graphics
-        Dim i, j, pattern, fillP, mnth, val As Integer
+        Dim i, j, labelCount, fillP, mnth, val As Integer
         Dim k, p As Double
         Dim pen As New Pen(Color.Black)
         Dim brush As SolidBrush = New SolidBrush(Color.Black)
         Dim font As Font = New Font("arial", 8, FontStyle.Regular)
         Dim font2 As Font = New Font("arial", 7, FontStyle.Regular)
-        pattern = xAxis.Length
+        labelCount = xAxis.Length
         val = yAxis.Length
         fillP = 50
         ' fillP is the left margin kept for the Y labels. mnth is the plot width and val the plot
@@ -33,10 +33,8 @@ Public Class CommonGraphs
 
         graph = Graphics.FromImage(bmp)
         graph.Clear(Color.Snow)
-        ' VB's / yields a Double, which is rounded when assigned to Integer. For example, mnth 200
-        ' over 3 labels gives i = 67.
-        i = (mnth / pattern)
-        For j = 0 To pattern - 1
+        i = (mnth / labelCount)
+        For j = 0 To labelCount - 1
             k = fillP + (i * j)
             p = val
             graph.DrawString(xAxis(j), font, brush, k, p + 5)
@@ -179,7 +177,7 @@ Public Class CommonGraphs
         Dim width As Integer = pb.Width - 2
         Dim height As Integer = pb.Height - 2
         Dim graph As Graphics
-        Dim i, j, pattern, fillP, mnth, val As Integer
+        Dim i, j, labelCount, fillP, mnth, val As Integer
         Dim k, p As Double
         Dim pen As New Pen(Color.Black)
         Dim brush As SolidBrush = New SolidBrush(Color.Black)
@@ -188,7 +186,7 @@ Public Class CommonGraphs
         Dim font As Font = New Font("arial", 7, FontStyle.Regular)
         Dim font2 As Font = New Font("arial", 7, FontStyle.Bold)
         Dim font3 As Font = New Font("arial", 5, FontStyle.Regular)
-        pattern = xAxis1.Length
+        labelCount = xAxis1.Length
         val = yAxis.Length
         fillP = 50
         mnth = width - fillP
@@ -196,8 +194,8 @@ Public Class CommonGraphs
 
         graph = Graphics.FromImage(bmp)
         graph.Clear(Color.Snow)
-        i = (mnth / pattern)
-        For j = 0 To pattern - 1
+        i = (mnth / labelCount)
+        For j = 0 To labelCount - 1
             k = fillP + (i * j)
             p = val
             ' Labels equal to "Budget" are drawn olive, and all others dark olive green.
@@ -208,7 +206,7 @@ Public Class CommonGraphs
             End If
             graph.DrawLine(pen, CInt(k), CInt(p + 2), CInt(k), CInt(p - 2))
         Next
-        For j = 0 To pattern - 1
+        For j = 0 To labelCount - 1
             k = fillP + (i * j)
             p = val
             graph.DrawString(xAxis2(j), font2, brush, k, p + 15)
@@ -322,8 +320,8 @@ Public Class CommonGraphs
         ' Rounds the magnitude of m up to the next value whose first digit is one higher and whose
         ' other digits are zero. For example, 1234 gives 2000, 950 gives 1000, 7 gives 8 and 0
         ' gives 1. The sign is dropped, so the result is always positive and greater than |m|.
-        ' That keeps the divisions by topP, topN, tallest and negTallest away from zero.
-        Dim NewNumb As String
+        ' That keeps the divisions by topP and topN away from zero.
+        Dim firstDigit As String
         Dim I As Integer
         Dim Num As String
         Dim NumLen As Integer
@@ -332,10 +330,9 @@ Public Class CommonGraphs
         ' Math.Abs throws OverflowException for Integer.MinValue. Inputs from 2,000,000,000 upward
         ' build a string that CInt cannot fit, so they throw as well.
         Num = Math.Abs(m)
-        Num = Num.ToString
         NumLen = Len(Num)  'No. of digit
-        NewNumb = Left(Num, 1)   'first digit
-        I = NewNumb
+        firstDigit = Left(Num, 1)
+        I = firstDigit
         I = I + 1    'Increase first digit by 1
         x = NumLen - 1     'No. of zeros. Number of digit minus 1
         ' The upper bound is read once, before x is reused as the counter, so the loop appends
@@ -371,7 +368,7 @@ Public Class CommonGraphs
         Dim sum As Double = 0
 
         For j = 0 To ang.Length - 1
-            sum += Convert.ToDouble(ang(j))
+            sum += ang(j)
         Next
         bmp = New Bitmap(pb.Width, pb.Height)
         graph = Graphics.FromImage(bmp)
@@ -379,27 +376,25 @@ Public Class CommonGraphs
         ' The legend's position comes from the box width, not its height. Each row moves 15 pixels
         ' down before drawing, so the first row sits at appY + 15.
         Dim appY As Integer = pb.Width / 2 + 20
-        Dim textPoint As New Point(8, appY)
-        Dim graphicsPoint As New Point(30, appY - 2)
+        Dim swatchPoint As New Point(8, appY)
+        Dim labelPoint As New Point(30, appY - 2)
 
 #Region "Legends"
         For i = 0 To legends.Length - 1
-            textPoint.X = 5
-            graphicsPoint.X = 30
-            textPoint.Y += 15
-            graphicsPoint.Y += 15
-            ' The swatch is drawn at textPoint and the text at graphicsPoint, 25 pixels to the
-            ' right and 2 pixels higher.
-            graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(i))), textPoint.X, textPoint.Y, 20, 10)
-            graph.DrawRectangle(New Pen(Color.Black), textPoint.X, textPoint.Y, 20, 10)
-            graph.DrawString(legends(i).ToString, New Font("Tahoma", 8, FontStyle.Regular), New SolidBrush(Color.Black), graphicsPoint.X, graphicsPoint.Y)
+            swatchPoint.X = 5
+            labelPoint.X = 30
+            swatchPoint.Y += 15
+            labelPoint.Y += 15
+            graph.FillRectangle(New SolidBrush(Color.FromArgb(cls(i))), swatchPoint.X, swatchPoint.Y, 20, 10)
+            graph.DrawRectangle(New Pen(Color.Black), swatchPoint.X, swatchPoint.Y, 20, 10)
+            graph.DrawString(legends(i).ToString, New Font("Tahoma", 8, FontStyle.Regular), New SolidBrush(Color.Black), labelPoint.X, labelPoint.Y)
         Next i
 #End Region
 
 #Region "Plotting"
         For i = 0 To ang.Length - 1
             'workout the % of Angle against Total 360
-            angle = Convert.ToDouble(ang(i)) / sum * 100
+            angle = ang(i) / sum * 100
             'add up the starting angles to get the end angle
             eA = bS + (angle * 3.6)
             fillPie(graph, New SolidBrush(Color.FromArgb(cls(i))), cX, cY, w, h, bS, eA)
@@ -412,7 +407,7 @@ Public Class CommonGraphs
         '' Draw the frame for PieChart
         For i = 0 To ang.Length - 1
             'workout the % of Angle against Total 360
-            angle = Convert.ToDouble(ang(i)) / sum * 100
+            angle = ang(i) / sum * 100
             'add up the starting angles to get the end angle
             eA = bS + (angle * 3.6)
             drawPie(graph, New Pen(Color.Black), cX, cY, w, h, bS, eA)
@@ -426,15 +421,14 @@ Public Class CommonGraphs
 
     ''PIECHART
     'fills the segment with the required colour
-    Public Shared Sub fillPie(ByVal graphicsObject As System.Drawing.Graphics, ByVal solidBrush As System.Drawing.SolidBrush, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal startAngle As Double, ByVal sweepAngle As Double)
+    Public Shared Sub fillPie(ByVal graphicsObject As System.Drawing.Graphics, ByVal solidBrush As System.Drawing.SolidBrush, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal startAngle As Double, ByVal endAngle As Double)
 
         'work out points on circumference
         Dim circumferenceX(0 To 12) As Double
         Dim circumferenceY(0 To 12) As Double
-        ' sweepAngle receives the end angle in degrees, not a span, so the arc is cut into ten
-        ' equal steps between the two angles. Angles run clockwise from the positive X axis
+        ' The arc is cut into ten equal steps between the two angles. Angles run clockwise from the positive X axis
         ' because Y grows downward.
-        Dim slice As Double = (sweepAngle - startAngle) / 10
+        Dim slice As Double = (endAngle - startAngle) / 10
 
         Dim currentAngle As Double = startAngle
         'for each slice of the pie
@@ -446,8 +440,8 @@ Public Class CommonGraphs
         Next
         ' Points 10 and 11 both lie at the end angle. Index 12 of the circumference arrays is
         ' never set.
-        circumferenceX(11) = (x + Math.Cos(sweepAngle * (Math.PI / 180)) * (width / 2))
-        circumferenceY(11) = (y + Math.Sin(sweepAngle * (Math.PI / 180)) * (height / 2))
+        circumferenceX(11) = (x + Math.Cos(endAngle * (Math.PI / 180)) * (width / 2))
+        circumferenceY(11) = (y + Math.Sin(endAngle * (Math.PI / 180)) * (height / 2))
 
         ' create the points required to fill in the whole pie
         Dim pointsArray(0 To 12) As System.Drawing.Point
@@ -470,13 +464,13 @@ Public Class CommonGraphs
 
     End Sub
     ' draw in the lines of the pie
-    Public Shared Sub drawPie(ByVal graphicsObject As System.Drawing.Graphics, ByVal pen As System.Drawing.Pen, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal startAngle As Double, ByVal sweepAngle As Double)
+    Public Shared Sub drawPie(ByVal graphicsObject As System.Drawing.Graphics, ByVal pen As System.Drawing.Pen, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal startAngle As Double, ByVal endAngle As Double)
         'work out points on circumference
         Dim circumferenceX(0 To 12) As Double
         Dim circumferenceY(0 To 12) As Double
         ' This builds the same point set as fillPie. DrawPolygon closes back to the centre,
         ' outlining both radii and the arc.
-        Dim slice As Double = (sweepAngle - startAngle) / 10
+        Dim slice As Double = (endAngle - startAngle) / 10
         Dim currentAngle As Double = startAngle
         'for each slice of the pie
         For a As Integer = 0 To 10
@@ -485,8 +479,8 @@ Public Class CommonGraphs
             circumferenceY(a) = (y + Math.Sin(currentAngle * (Math.PI / 180)) * (height / 2))
             currentAngle += slice
         Next
-        circumferenceX(11) = (x + Math.Cos(sweepAngle * (Math.PI / 180)) * (width / 2))
-        circumferenceY(11) = (y + Math.Sin(sweepAngle * (Math.PI / 180)) * (height / 2))
+        circumferenceX(11) = (x + Math.Cos(endAngle * (Math.PI / 180)) * (width / 2))
+        circumferenceY(11) = (y + Math.Sin(endAngle * (Math.PI / 180)) * (height / 2))
 
         ' create the points required to draw every line in the pie
         Dim pointsArray(0 To 12) As System.Drawing.Point
@@ -513,7 +507,6 @@ Public Class CommonGraphs
     ''' entries are ignored, and fewer throw IndexOutOfRangeException.
     ''' </summary>
     Public Shared Sub DrawLineChart(ByVal pb As PictureBox, ByVal xAxis() As String, ByVal income() As Integer, ByVal expense() As Integer, ByVal saving() As Integer)
-        Dim isNeg = False
         Dim bmp As New Bitmap(pb.Width, pb.Height) 'Dimensions for Picturebox pb
         Dim width As Integer = pb.Width - 2
         Dim height As Integer = pb.Height - 2
@@ -554,8 +547,8 @@ Public Class CommonGraphs
             '' For Negative Bars 
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, height)
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, CInt(height / 2), mnth, CInt(height / 2))
-            Dim tallest As Integer = maxpoint(tallestBar(income, expense, saving))
-            Dim yS As Double = tallest / 2 'Y-Axis increment unit
+            Dim topP As Integer = maxpoint(tallestBar(income, expense, saving))
+            Dim yS As Double = topP / 2 'Y-Axis increment unit
             Dim fillA As Integer = height / 2 / 2 'Height unit of Y-Axis
             For j = 0 To 2
                 Dim xPos As Double = fillP
@@ -571,8 +564,8 @@ Public Class CommonGraphs
                 End If
             Next j
 
-            Dim negTallest As Integer = maxpoint(tallestNegBar(income, expense, saving)) 'Finds the largest scale on Y-Axis(NEG)
-            Dim yN As Double = negTallest / 2 'Y-Axis increment unit(NEG)
+            Dim topN As Integer = maxpoint(tallestNegBar(income, expense, saving)) 'Finds the largest scale on Y-Axis(NEG)
+            Dim yN As Double = topN / 2 'Y-Axis increment unit(NEG)
             Dim fillN As Integer = height / 2 / 2 'Height unit of Y-Axis(NEG)
             For j = 0 To 2
                 Dim xPos2 As Double = fillP
@@ -598,8 +591,8 @@ Public Class CommonGraphs
             Dim incomeBarX, incomeBarY2 As Double
             ' Positive and negative values have separate scales, so equal distances above and
             ' below the zero line can stand for different amounts.
-            Dim unitBarP As Double = (((height / 2) / tallest)) 'To plot Positive bars
-            Dim unitBarN As Double = (((height / 2) / negTallest)) 'To plot Negative bars
+            Dim unitBarP As Double = (((height / 2) / topP)) 'To plot Positive bars
+            Dim unitBarN As Double = (((height / 2) / topN)) 'To plot Negative bars
             For j = 0 To 11
                 incomeBarX = fillP + (i * j)
                 If income(j) < 0 Then
@@ -652,10 +645,10 @@ Public Class CommonGraphs
             '' For Positive Bars
             graph.DrawRectangle(New Pen(Color.Black, 1), fillP, 0, mnth, height)
             ' Finds the greatest integer in the arrays
-            Dim tallest As Integer = maxpoint(tallestBar(income, expense, saving))
+            Dim topP As Integer = maxpoint(tallestBar(income, expense, saving))
             ' Kept as Double, so small scales show fractional labels. For example, a top value of
             ' 1 gives a scale of 2 and steps of 0.5.
-            Dim yS As Double = tallest / 4 'Y-Axis increment unit
+            Dim yS As Double = topP / 4 'Y-Axis increment unit
             Dim fillA As Integer = height / 4 'Height unit of Y-Axis
             For j = 0 To 4
                 Dim xPos As Double = fillP
@@ -677,7 +670,7 @@ Public Class CommonGraphs
             Dim incomeBarX, incomeBarY2 As Double
             ' Assumes no value is negative, which isNegGrp has already established for this
             ' branch.
-            Dim unit As Double = height / tallest
+            Dim unit As Double = height / topP
 
             For j = 0 To 11
                 incomeBarX = fillP + (i * j)
@@ -767,8 +760,6 @@ Public Class CommonGraphs
     End Function
     '' Check if the array contains any value that is less than zero
     Shared Function isNegGrp(ByVal income() As Integer, ByVal expense() As Integer, ByVal saving() As Integer)
-        ' isNeg has no type and stays Nothing when no value is negative. The caller's = True
-        ' comparison treats that as False.
         Dim num As Integer
         Dim isNeg
         For Each num In income
