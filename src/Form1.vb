@@ -12,17 +12,8 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' This menu is declared without WithEvents, so a Handles clause cannot name mnuMain itself.
-    ''' The menu items below are declared WithEvents and can be handled directly.
-    ''' </summary>
     Private mnuMain As System.Windows.Forms.MainMenu
 
-    ''' <summary>
-    ''' With WithEvents, a Handles clause in the form binds to the field rather than to one object.
-    ''' When a field is assigned a different object, those handlers move from the old object to the
-    ''' new one. Friend also lets other types in the same assembly reach each control.
-    ''' </summary>
     Friend WithEvents mnuVoucher As System.Windows.Forms.MenuItem
     Friend WithEvents mnuContra As System.Windows.Forms.MenuItem
     Friend WithEvents mnuRecipt As System.Windows.Forms.MenuItem
@@ -177,34 +168,15 @@ Partial Public Class Form1
 
     Friend WithEvents SaveFileTransactions As System.Windows.Forms.SaveFileDialog
 
-    ''' <summary>
-    ''' One connection object serves the whole form. Assigning a different connection to this field
-    ''' does not close the one it replaces.
-    ''' </summary>
     Private cn As SqlCeConnection
     Private cmd As SqlCeCommand
-    ''' <summary>
-    ''' These reader fields are single slots shared by every method of the form. Assigning a new
-    ''' reader does not close the one it replaces, so each reader has to be closed before its field
-    ''' is reused or the form closes.
-    ''' </summary>
     Private dr As SqlCeDataReader
     Private dr1 As SqlCeDataReader
     Private dr2 As SqlCeDataReader
     Private drf As SqlCeDataReader
     Private da As SqlCeDataAdapter
-    ''' <summary>
-    ''' The table starts as Nothing until a New DataTable is assigned. Fill on an existing table
-    ''' adds the fetched rows to the rows already in it; unless the table has a primary key, a
-    ''' second fill without clearing it first gives each row twice.
-    ''' </summary>
     Private dt As DataTable
     Private mb As MessageBox
-    ''' <summary>
-    ''' Each of these strings starts as Nothing. The VB = and &lt;&gt; operators treat Nothing like
-    ''' a zero-length string, but calling an instance member such as .Length or .Trim() on it throws
-    ''' NullReferenceException.
-    ''' </summary>
     Private strpanelname As String
     Private vtype As String
     Private grac As String
@@ -217,26 +189,13 @@ Partial Public Class Form1
     Private yrrpt_st As String
     Private yrgrp_st As String
     Private acc_trans As String
-    ''' <summary>
-    ''' Both lists are Nothing until created with New. Calling Add on them, or looping over them
-    ''' with For Each, throws NullReferenceException before that.
-    ''' </summary>
     Private MyList As List(Of String)
     Private lstList As List(Of String)
-    ''' <summary>
-    ''' These start at 0 when the form is created. A 0 read from one of them may only mean the field
-    ''' was never set.
-    ''' </summary>
     Private frac As Integer
     Private toac As Integer
     Private lid1 As Integer
     Private lid2 As Integer
     Private bgid As Integer
-    ''' <summary>
-    ''' These Decimal fields start at 0 when the form is created and keep their value between calls.
-    ''' A total built by adding to one of them carries over into the next run unless it is set back
-    ''' to 0 first.
-    ''' </summary>
     Private acctot As Decimal
     Private exptot As Decimal
     Private savtot As Decimal
@@ -244,25 +203,12 @@ Partial Public Class Form1
     Private budget_exp As Decimal
     Private budget_sav As Decimal
     Private obal As Decimal
-    ''' <summary>
-    ''' These arrays start as Nothing and need New with a size before any element is read or
-    ''' written. They hold whole numbers only. A Decimal put in through CInt is rounded half to
-    ''' even, so 2.5 becomes 2 and 3.5 becomes 4.
-    ''' </summary>
     Private income As Integer()
     Private expense As Integer()
     Private saving As Integer()
-    ''' <summary>
-    ''' All three start as False when the form is created and stay so until code sets them.
-    ''' </summary>
     Private blnacc As Boolean
     Private loading As Boolean
     Private addbg As Boolean
-    ''' <summary>
-    ''' These are Public, so code outside the form can read and change them as well. They start as
-    ''' 0, Nothing and False when the form is created and keep their values until something assigns
-    ''' them.
-    ''' </summary>
     Public dNumber As Double
     Public sOperation As String
     Public bHasFirstNumber As Boolean
