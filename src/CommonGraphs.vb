@@ -426,8 +426,8 @@ Public Class CommonGraphs
         'work out points on circumference
         Dim circumferenceX(0 To 12) As Double
         Dim circumferenceY(0 To 12) As Double
-        ' The arc is cut into ten equal steps between the two angles. Angles run clockwise from the positive X axis
-        ' because Y grows downward.
+        ' The arc is cut into ten equal steps between the two angles. Angles run clockwise from
+        ' the positive X axis because Y grows downward.
         Dim slice As Double = (endAngle - startAngle) / 10
 
         Dim currentAngle As Double = startAngle
